@@ -128,7 +128,7 @@ Partial Public Class Form3
         Form1.Show()
     End Sub
 
-    Private Sub Form3_Load(sender As Object, e As EventArgs)
+    Private Sub Form3_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Value is set only after Maximum is in place. With no clusters, or an empty first
         ' cluster, the Maximum would drop below 1, and setting Value to 1 would then throw.

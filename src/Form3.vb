@@ -65,11 +65,11 @@ Partial Public Class Form3
         TextBox96.Text = Format(MLang_Sigma(NumericUpDown1.Value - 1), "0.000")
 
 
-        ' Unlike the point lookups further down, this indexes PuntosFinales by the cluster index
-        ' alone, with no valorinicial offset.
-        TextBox9.Text = Format(cX(PuntosFinales(NumericUpDown1.Value - 1)), "0.000")
-        TextBox10.Text = Format(cY(PuntosFinales(NumericUpDown1.Value - 1)), "0.000")
-        TextBox11.Text = Format(cZ(PuntosFinales(NumericUpDown1.Value - 1)), "0.000")
+        ' Like the point lookups further down, this reads the selected point's slot in
+        ' PuntosFinales, valorinicial + NumericUpDown2.Value - 1.
+        TextBox9.Text = Format(cX(PuntosFinales(valorinicial + NumericUpDown2.Value - 1)), "0.000")
+        TextBox10.Text = Format(cY(PuntosFinales(valorinicial + NumericUpDown2.Value - 1)), "0.000")
+        TextBox11.Text = Format(cZ(PuntosFinales(valorinicial + NumericUpDown2.Value - 1)), "0.000")
 
 
         ' camps(0) decides which colour and intensity values are shown for the selected point: 1

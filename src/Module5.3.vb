@@ -36,9 +36,7 @@ Partial Module Module5
 
         For i3 = 0 To numpoints - 1
             Select Case status
-                Case 0
-                    ' End open .gro
-                Case 1
+                Case 0, 1
                     ' A point with any coordinate exactly zero is left out of the grid, so it
                     ' is never visited or vectorized later.
                     If cX(i3) <> 0 And cY(i3) <> 0 And cZ(i3) <> 0 Then
@@ -96,7 +94,7 @@ Partial Module Module5
         Dim punt, k As Integer
         Dim NumberInsert As ULong
         Dim f As Integer = 0
-        Dim g As Integer = 0
+        Dim g2 As Integer = 0
         Select Case status
             Case 0
                 ' The number of cells to search on each side is the radius divided by the cell
@@ -231,7 +229,7 @@ Partial Module Module5
                                         Case 3
                                             PrintLine(2, cX(n), cY(n), cZ(n), Avector, Bvector, Cvector, orien(n), pend(n), prop3(n), kapa(n), R(n), G(n), B(n), Intensity(n), seleccio)
                                     End Select
-                                    ' f and g count only the rows with computed values, and
+                                    ' f and g2 count only the rows with computed values, and
                                     ' they feed the percentages and the log.
                                     f = f + 1
                                 Else
@@ -245,7 +243,7 @@ Partial Module Module5
                                         Case 3
                                             PrintLine(3, cX(n), cY(n), cZ(n), Avector, Bvector, Cvector, orien(n), pend(n), prop3(n), kapa(n), R(n), G(n), B(n), Intensity(n), seleccio)
                                     End Select
-                                    g = g + 1
+                                    g2 = g2 + 1
                                 End If
 
                                 seleccio = 0
@@ -307,7 +305,7 @@ Partial Module Module5
         ' than an exception.
         Form1.Label30.Text = Format(((f * 100) / NumberPointsReference), "0.0") & " %"
         Form1.Label30.Refresh()
-        Form1.Label31.Text = Format(((g * 100) / NumberPointsComparate), "0.0") & " %"
+        Form1.Label31.Text = Format(((g2 * 100) / NumberPointsComparate), "0.0") & " %"
         Form1.Label31.Refresh()
 
         Form1.ProgressBar1.Value = 100
@@ -319,14 +317,19 @@ Partial Module Module5
         PrintLine(5, "Cell size: " & Format(Convert.ToDouble(Form1.NumericUpDown8.Value), "0.000000"))
 
         PrintLine(5, "Number of Reference accepted points: " & Str(f))
-        PrintLine(5, "Number of Compared accepted points: " & Str(g))
+        PrintLine(5, "Number of Compared accepted points: " & Str(g2))
         PrintLine(5, "Radii vector Reference: " & Format(Convert.ToDouble(Form1.NumericUpDown1.Value), "0.0000"))
         PrintLine(5, "Radii vector Compared: " & Format(Convert.ToDouble(Form1.NumericUpDown2.Value), "0.0000"))
-        Form1.TextBox9.Text = "PCM_1_" & Form1.TextBox5.Text & "_Vector_Refer_" & Str(Repet_Vector) & ".txt"
+        If Repet_Vector = 0 Then
+            Form1.TextBox9.Text = "PCM_1_" & Form1.TextBox5.Text & "_Vector_Refer" & ".txt"
+            Form1.TextBox10.Text = "PCM_2_" & Form1.TextBox5.Text & "_Vector_Compared" & ".txt"
+        Else
+            Form1.TextBox9.Text = "PCM_1_" & Form1.TextBox5.Text & "_Vector_Refer_" & Str(Repet_Vector) & ".txt"
+            Form1.TextBox10.Text = "PCM_2_" & Form1.TextBox5.Text & "_Vector_Compared_" & Str(Repet_Vector) & ".txt"
+        End If
         Form1.TextBox9.Refresh()
 
 
-        Form1.TextBox10.Text = "PCM_1_" & Form1.TextBox5.Text & "_Vector_Compared_" & Str(Repet_Vector) & ".txt"
         Form1.TextBox10.Refresh()
 
     End Sub

@@ -453,5 +453,150 @@ jump1:
 
     End Sub
 
+    ''' <summary>
+    ''' The cluster step, after savclusters3. A cluster is a connected group of reference points
+    ''' whose Predomini1 is 1 or 2, two such points joined when they are closer than
+    ''' NumericUpDown3, searched through the grid as savclusters3 searches it. Clusters are
+    ''' numbered in the order the grid scan meets them. PuntosFinales holds the point indices of
+    ''' cluster 1, then cluster 2, and so on, and each ML list gets one entry per cluster.
+    ''' </summary>
+    Sub buildclusters()
+        Dim point_step As Integer = CType(((Form1.NumericUpDown3.Value) / Form1.NumericUpDown8.Value), Integer)
+        point_step = CType(Int(point_step), Integer) + 1
+        Dim canviat As Func(Of Integer, Boolean) = Function(p) Referencia_NoReferencia(p) AndAlso (Predomini1(p) = 1 Or Predomini1(p) = 2)
+        Dim visitat(cX.Count - 1) As Boolean
+        ' Mean spacing squared: the area that one reference point stands for.
+        Dim a As Double = PointdensityReference ^ 2
+
+        PuntosFinales.Clear()
+        MLNumberCluster.Clear()
+        MLCodi.Clear()
+        For Each llista In {MLConfi, MLTotalVolume, MLPositiveVol, MLNegativeVol, MLArea, MLCx, MLCy, MLCz, MLr,
+                MLRrmean, MLRrSigma, MLGrmean, MLGrSigma, MLBrmean, MLBrSigma, MLRcmean, MLRcSigma, MLGcmean, MLGcSigma,
+                MLBcmean, MLBcSigma, MLIrMean, MLIrSigma, MLIcMean, MLIcSigma, MLOrientationSetsRef, MLOrientationSetsCom,
+                MLPredo_1_Mean, MLPredo_1_Sigma, MLPredo_2_Mean, MLPredo_2_Sigma, MLPredo_3_Mean, MLPredo_3_Sigma,
+                MLPredo_4_Mean, MLPredo_4_Sigma, MLang_Mean, MLang_Sigma, MLAziRef_Mean, MLAziCom_Mean, MLSloRef_Mean,
+                MLSloCom_Mean, MLCopRef_Mean, MLCopRef_Sigma, MLCopCom_Mean, MLCopCom_Sigma, MLColRef_Mean,
+                MLColRef_Sigma, MLColCom_Mean, MLColCom_Sigma}
+            llista.Clear()
+        Next
+
+        For i = 0 To amplex
+            For j = 0 To ampley
+                For k = 0 To amplez
+                    For Point_Number = 1 To contadomax(i)(j)(k)
+                        Dim pcv As Integer = refer(i)(j)(k)(Point_Number - 1)
+                        If visitat(pcv) OrElse Not canviat(pcv) Then Continue For
+                        ' A new cluster grows from pcv: each point added is searched in turn.
+                        Dim inici As Integer = PuntosFinales.Count
+                        visitat(pcv) = True
+                        PuntosFinales.Add(pcv)
+                        Dim slot As Integer = inici
+                        Do While slot < PuntosFinales.Count
+                            Dim p As Integer = PuntosFinales(slot)
+                            ' The point's cell, found as carregarmodels finds it.
+                            Dim ci As Integer = (cX(p) - xmin) * redux
+                            Dim cj As Integer = (cY(p) - ymin) * redux
+                            Dim ck As Integer = (cZ(p) - zmin) * redux
+                            For kx = Math.Max(ci - point_step, 0) To Math.Min(ci + point_step, amplex)
+                                For ky = Math.Max(cj - point_step, 0) To Math.Min(cj + point_step, ampley)
+                                    For kz = Math.Max(ck - point_step, 0) To Math.Min(ck + point_step, amplez)
+                                        For Point_Number2 = 1 To contadomax(kx)(ky)(kz)
+                                            Dim pcv2 As Integer = refer(kx)(ky)(kz)(Point_Number2 - 1)
+                                            If visitat(pcv2) OrElse Not canviat(pcv2) Then Continue For
+                                            If Math.Sqrt((cX(p) - cX(pcv2)) ^ 2 + (cY(p) - cY(pcv2)) ^ 2 + (cZ(p) - cZ(pcv2)) ^ 2) < Form1.NumericUpDown3.Value Then
+                                                visitat(pcv2) = True
+                                                PuntosFinales.Add(pcv2)
+                                            End If
+                                        Next
+                                    Next
+                                Next
+                            Next
+                            slot = slot + 1
+                        Loop
+
+                        Dim punts As List(Of Integer) = PuntosFinales.GetRange(inici, PuntosFinales.Count - inici)
+                        MLNumberCluster.Add(punts.Count)
+                        estadistica_cluster(punts, Function(p) cX(p), MLCx, Nothing)
+                        estadistica_cluster(punts, Function(p) cY(p), MLCy, Nothing)
+                        estadistica_cluster(punts, Function(p) cZ(p), MLCz, Nothing)
+                        estadistica_cluster(punts, Function(p) Predomini1(p), MLPredo_1_Mean, MLPredo_1_Sigma)
+                        estadistica_cluster(punts, Function(p) Predomini2_0(p), MLPredo_2_Mean, MLPredo_2_Sigma)
+                        estadistica_cluster(punts, Function(p) Predomini2_1(p), MLPredo_3_Mean, MLPredo_3_Sigma)
+                        estadistica_cluster(punts, Function(p) Predomini2_2(p), MLPredo_4_Mean, MLPredo_4_Sigma)
+                        estadistica_cluster(punts, Function(p) orien(p), MLAziRef_Mean, Nothing)
+                        estadistica_cluster(punts, Function(p) orien(ClusterItem(p)), MLAziCom_Mean, Nothing)
+                        estadistica_cluster(punts, Function(p) pend(p), MLSloRef_Mean, Nothing)
+                        estadistica_cluster(punts, Function(p) pend(ClusterItem(p)), MLSloCom_Mean, Nothing)
+                        estadistica_cluster(punts, Function(p) prop3(p), MLColRef_Mean, MLColRef_Sigma)
+                        estadistica_cluster(punts, Function(p) prop3(ClusterItem(p)), MLColCom_Mean, MLColCom_Sigma)
+                        estadistica_cluster(punts, Function(p) kapa(p), MLCopRef_Mean, MLCopRef_Sigma)
+                        estadistica_cluster(punts, Function(p) kapa(ClusterItem(p)), MLCopCom_Mean, MLCopCom_Sigma)
+                        estadistica_cluster(punts, Function(p) angn(p), MLang_Mean, MLang_Sigma)
+                        estadistica_cluster(punts, Function(p) Intensity(p), MLIrMean, MLIrSigma)
+                        estadistica_cluster(punts, Function(p) Intensity(ClusterItem(p)), MLIcMean, MLIcSigma)
+                        estadistica_cluster(punts, Function(p) R(p), MLRrmean, MLRrSigma)
+                        estadistica_cluster(punts, Function(p) G(p), MLGrmean, MLGrSigma)
+                        estadistica_cluster(punts, Function(p) B(p), MLBrmean, MLBrSigma)
+                        estadistica_cluster(punts, Function(p) R(ClusterItem(p)), MLRcmean, MLRcSigma)
+                        estadistica_cluster(punts, Function(p) G(ClusterItem(p)), MLGcmean, MLGcSigma)
+                        estadistica_cluster(punts, Function(p) B(ClusterItem(p)), MLBcmean, MLBcSigma)
+
+                        MLArea.Add(a * punts.Count)
+                        MLPositiveVol.Add(a * punts.Where(Function(p) Closest(p) > 0).Sum(Function(p) Closest(p)))
+                        MLNegativeVol.Add(a * punts.Where(Function(p) Closest(p) < 0).Sum(Function(p) -Closest(p)))
+                        MLTotalVolume.Add(MLPositiveVol.Last - MLNegativeVol.Last)
+
+                        ' Pearson's r between the signed closest distance and the mean distance.
+                        Dim mc As Double = punts.Average(Function(p) Closest(p))
+                        Dim md As Double = punts.Average(Function(p) media_distance(p))
+                        MLr.Add(punts.Sum(Function(p) (Closest(p) - mc) * (media_distance(p) - md)) / Math.Sqrt(punts.Sum(Function(p) (Closest(p) - mc) ^ 2) * punts.Sum(Function(p) (media_distance(p) - md) ^ 2)))
+
+                        MLOrientationSetsRef.Add(angle_normal_mitjana(punts))
+                        MLOrientationSetsCom.Add(angle_normal_mitjana(punts.Select(Function(p) ClusterItem(p))))
+                        MLCodi.Add("0")
+                        MLConfi.Add(0)
+                    Next
+                Next
+            Next
+        Next
+
+        Form1.Label57.Text = MLNumberCluster.Count
+        Form1.Label57.Refresh()
+        PrintLine(5, "Number of clusters: " & MLNumberCluster.Count)
+        If processtatus = 0 Then
+            Form1.Button8.Enabled = True
+            Form1.Button9.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds the mean of valor over the points to mitjana and, unless sigma is Nothing, its
+    ''' population standard deviation to sigma.
+    ''' </summary>
+    Private Sub estadistica_cluster(punts As List(Of Integer), valor As Func(Of Integer, Double), mitjana As List(Of Double), sigma As List(Of Double))
+        Dim mitja As Double = punts.Average(valor)
+        mitjana.Add(mitja)
+        If sigma IsNot Nothing Then sigma.Add(Math.Sqrt(punts.Average(Function(p) (valor(p) - mitja) ^ 2)))
+    End Sub
+
+    ''' <summary>
+    ''' Mean angle, in degrees, between the normal (vector_i, vector_j, vector_k) of each point and
+    ''' the points' mean normal. Points with no normal (all three components 0) are left out.
+    ''' </summary>
+    Private Function angle_normal_mitjana(punts As IEnumerable(Of Integer)) As Double
+        Dim amb_normal As List(Of Integer) = punts.Where(Function(p) vector_i(p) <> 0 Or vector_j(p) <> 0 Or vector_k(p) <> 0).ToList()
+        Dim si As Double = amb_normal.Sum(Function(p) vector_i(p))
+        Dim sj As Double = amb_normal.Sum(Function(p) vector_j(p))
+        Dim sk As Double = amb_normal.Sum(Function(p) vector_k(p))
+        Dim suma As Double = 0
+        For Each p In amb_normal
+            Dim cosinus As Double = (vector_i(p) * si + vector_j(p) * sj + vector_k(p) * sk) / Math.Sqrt((si ^ 2 + sj ^ 2 + sk ^ 2) * (vector_i(p) ^ 2 + vector_j(p) ^ 2 + vector_k(p) ^ 2))
+            ' Rounding can take the cosine of equal normals just past 1.
+            suma = suma + Math.Acos(Math.Min(1, cosinus)) * 180 / Math.PI
+        Next
+        Return suma / amb_normal.Count
+    End Function
+
 
 End Module

@@ -365,13 +365,14 @@ Module Estereoplot
         color2 = System.Drawing.Color.FromArgb(255, System.Drawing.Color.CornflowerBlue)
 
         ' NumericUpDown1 is a 1-based cluster number. The loop covers that cluster's
-        ' MLNumberCluster count, starting at valorinicial.
+        ' MLNumberCluster slots in PuntosFinales, starting at valorinicial; p is the point.
         For statut = valorinicial To (MLNumberCluster(Form3.NumericUpDown1.Value - 1)) + valorinicial - 1
+            Dim p As Integer = PuntosFinales(statut)
             ' Equal-area mapping: the radius works out to sqrt(1 - cos dip). Dip 0 plots at the
             ' centre, dip 60 at 0.707 of the radius, and dip 90 on the rim.
-            Kalfa = -Sin((90 - pend(statut)) * (Math.PI / 180))
-            x = (Cos((90 - pend(statut)) * (Math.PI / 180))) * (Cos(((orien(ClusterItem(statut))) - 180) * (Math.PI / 180)))
-            y = (Cos((90 - pend(statut)) * (Math.PI / 180))) * (Sin(((orien(ClusterItem(statut))) - 180) * (Math.PI / 180)))
+            Kalfa = -Sin((90 - pend(p)) * (Math.PI / 180))
+            x = (Cos((90 - pend(p)) * (Math.PI / 180))) * (Cos(((orien(p)) - 180) * (Math.PI / 180)))
+            y = (Cos((90 - pend(p)) * (Math.PI / 180))) * (Sin(((orien(p)) - 180) * (Math.PI / 180)))
             Dim j As Double
             Dim k As Double
             j = 1 * (y * Sqrt(1 / (1 - Kalfa)))
@@ -384,11 +385,10 @@ Module Estereoplot
             Dim sb3 As New SolidBrush(color2)
             Form3.CreateGraphics.FillEllipse(sb3, node.X - 1, node.Y - 1, PointSizeX, PointSizeY)
 
-            ' A green dot is drawn after the blue one. Here pend is indexed through ClusterItem,
-            ' as orien is in both dots.
-            Kalfa = -Sin((90 - pend(ClusterItem(statut))) * (Math.PI / 180))
-            x = (Cos((90 - pend(ClusterItem(statut))) * (Math.PI / 180))) * (Cos(((orien(ClusterItem(statut))) - 180) * (Math.PI / 180)))
-            y = (Cos((90 - pend(ClusterItem(statut))) * (Math.PI / 180))) * (Sin(((orien(ClusterItem(statut))) - 180) * (Math.PI / 180)))
+            ' A green dot, the compared point ClusterItem(p), is drawn after the blue one.
+            Kalfa = -Sin((90 - pend(ClusterItem(p))) * (Math.PI / 180))
+            x = (Cos((90 - pend(ClusterItem(p))) * (Math.PI / 180))) * (Cos(((orien(ClusterItem(p))) - 180) * (Math.PI / 180)))
+            y = (Cos((90 - pend(ClusterItem(p))) * (Math.PI / 180))) * (Sin(((orien(ClusterItem(p))) - 180) * (Math.PI / 180)))
             j = 1 * (y * Sqrt(1 / (1 - Kalfa)))
             k = -1 * (x * Sqrt(1 / (1 - Kalfa)))
             node.X = (half * j) + poscirculeX + half - 2
@@ -406,8 +406,8 @@ Module Estereoplot
         Dim valor_concordancia As Integer
         Dim valor_contrari_concordancia As Integer
         Dim codinermesprop3 As Integer
-        ' Every ML list read below needs at least MLCx.Count entries. cX/cY/cZ need at least the
-        ' sum of MLNumberCluster entries.
+        ' Every ML list read below needs at least MLCx.Count entries. PuntosFinales needs at least
+        ' the sum of MLNumberCluster entries.
         For statut As Integer = 0 To MLCx.Count - 1
             If (MLPositiveVol(statut) > 0) And (MLNegativeVol(statut) < 0.00099) Then valor_concordancia = valor_concordancia + 1
             If MLPredo_1_Mean(statut) > 1.88 And MLPredo_1_Sigma(statut) < 0.32 Then valor_concordancia = valor_concordancia + 1
@@ -428,10 +428,12 @@ Module Estereoplot
             ' full match to 100 (14 * 7.1428 = 99.9992). The threshold of 70 needs at least 10
             ' rules: 10 gives 71, 9 gives 64.
             If Truncate(valor_concordancia * 7.1428 + 0.001) > 70 Then
+                MLCodi(statut) = "4"
+                MLConfi(statut) = Truncate(valor_concordancia * 7.1428 + 0.001)
                 For clusters As Integer = 0 To MLNumberCluster(statut) - 1
                     ' Output columns are x, y, z, the 1-based cluster number, the score, and the
                     ' class code "4".
-                    PrintLine(7, cX(codinermesprop3 + clusters), cY(codinermesprop3 + clusters), cZ(codinermesprop3 + clusters), statut + 1, Truncate(valor_concordancia * 7.1428 + 0.001), "4")
+                    PrintLine(7, cX(PuntosFinales(codinermesprop3 + clusters)), cY(PuntosFinales(codinermesprop3 + clusters)), cZ(PuntosFinales(codinermesprop3 + clusters)), statut + 1, Truncate(valor_concordancia * 7.1428 + 0.001), "4")
                 Next
             End If
 
@@ -455,15 +457,17 @@ Module Estereoplot
             ' The contrary rules use the same 14-rule scale and threshold. A cluster that passes
             ' both blocks is written twice, once as "4" and once as "3".
             If Truncate(valor_contrari_concordancia * 7.1428 + 0.001) > 70 Then
+                MLCodi(statut) = "3"
+                MLConfi(statut) = Truncate(valor_contrari_concordancia * 7.1428 + 0.001)
                 Dim begin As Integer = codinermesprop3
                 Dim final As Integer = codinermesprop3 + MLNumberCluster(statut) - 1
                 For clusters As Integer = begin To final
-                    PrintLine(7, cX(clusters), cY(clusters), cZ(clusters), statut + 1, Truncate(valor_contrari_concordancia * 7.1428 + 0.001), "3")
+                    PrintLine(7, cX(PuntosFinales(clusters)), cY(PuntosFinales(clusters)), cZ(PuntosFinales(clusters)), statut + 1, Truncate(valor_contrari_concordancia * 7.1428 + 0.001), "3")
                 Next
             End If
-            ' Running offset into cX/cY/cZ. Each cluster's points are stored one after another in
-            ' ML order, so this must advance even when nothing is printed. With counts 5 and 3,
-            ' the second cluster starts at index 5.
+            ' Running offset into PuntosFinales. Each cluster's points are stored one after another
+            ' in ML order, so this must advance even when nothing is printed. With counts 5 and 3,
+            ' the second cluster starts at slot 5.
             codinermesprop3 = MLNumberCluster(statut) + codinermesprop3
             ' Counters are reset per cluster so that scores do not carry over.
             valor_concordancia = 0
