@@ -410,7 +410,7 @@ Partial Class Form1
         '
         Me.RadioButton5.AutoSize = True
         Me.RadioButton5.Checked = True
-        Me.RadioButton5.Location = New System.Drawing.Point(215, 20)
+        Me.RadioButton5.Location = New System.Drawing.Point(200, 20)
         Me.RadioButton5.Name = "RadioButton5"
         Me.RadioButton5.Size = New System.Drawing.Size(118, 17)
         Me.RadioButton5.TabIndex = 1
@@ -443,7 +443,7 @@ Partial Class Form1
         'RadioButton2
         '
         Me.RadioButton2.AutoSize = True
-        Me.RadioButton2.Location = New System.Drawing.Point(215, 20)
+        Me.RadioButton2.Location = New System.Drawing.Point(200, 20)
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(112, 17)
         Me.RadioButton2.TabIndex = 1
@@ -476,7 +476,7 @@ Partial Class Form1
         '
         Me.RadioButton6.AutoSize = True
         Me.RadioButton6.Checked = True
-        Me.RadioButton6.Location = New System.Drawing.Point(215, 20)
+        Me.RadioButton6.Location = New System.Drawing.Point(200, 20)
         Me.RadioButton6.Name = "RadioButton6"
         Me.RadioButton6.Size = New System.Drawing.Size(107, 17)
         Me.RadioButton6.TabIndex = 1
@@ -1019,8 +1019,8 @@ Partial Class Form1
         '
         'Form1
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(980, 620)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.GroupBox2)

@@ -315,7 +315,7 @@ Partial Class Form3
         Me.GroupBox1.Controls.Add(Me.TextBox96)
         Me.GroupBox1.Location = New System.Drawing.Point(12, 45)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(500, 635)
+        Me.GroupBox1.Size = New System.Drawing.Size(500, 570)
         Me.GroupBox1.TabIndex = 7
         Me.GroupBox1.Text = "Cluster"
         '
@@ -385,7 +385,7 @@ Partial Class Form3
         Me.GroupBox2.Controls.Add(Me.TextBox38)
         Me.GroupBox2.Location = New System.Drawing.Point(520, 45)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(495, 635)
+        Me.GroupBox2.Size = New System.Drawing.Size(495, 570)
         Me.GroupBox2.TabIndex = 8
         Me.GroupBox2.Text = "Point"
         '
@@ -400,26 +400,26 @@ Partial Class Form3
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(175, 22)
+        Me.TextBox1.Location = New System.Drawing.Point(185, 22)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ReadOnly = True
-        Me.TextBox1.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(73, 20)
         Me.TextBox1.TabIndex = 1
         '
         'TextBox2
         '
-        Me.TextBox2.Location = New System.Drawing.Point(255, 22)
+        Me.TextBox2.Location = New System.Drawing.Point(263, 22)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.ReadOnly = True
-        Me.TextBox2.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(73, 20)
         Me.TextBox2.TabIndex = 2
         '
         'TextBox3
         '
-        Me.TextBox3.Location = New System.Drawing.Point(335, 22)
+        Me.TextBox3.Location = New System.Drawing.Point(341, 22)
         Me.TextBox3.Name = "TextBox3"
         Me.TextBox3.ReadOnly = True
-        Me.TextBox3.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox3.Size = New System.Drawing.Size(73, 20)
         Me.TextBox3.TabIndex = 3
         '
         'Label4
@@ -433,18 +433,18 @@ Partial Class Form3
         '
         'TextBox4
         '
-        Me.TextBox4.Location = New System.Drawing.Point(175, 49)
+        Me.TextBox4.Location = New System.Drawing.Point(185, 49)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.ReadOnly = True
-        Me.TextBox4.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox4.Size = New System.Drawing.Size(73, 20)
         Me.TextBox4.TabIndex = 5
         '
         'TextBox76
         '
-        Me.TextBox76.Location = New System.Drawing.Point(255, 49)
+        Me.TextBox76.Location = New System.Drawing.Point(263, 49)
         Me.TextBox76.Name = "TextBox76"
         Me.TextBox76.ReadOnly = True
-        Me.TextBox76.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox76.Size = New System.Drawing.Size(73, 20)
         Me.TextBox76.TabIndex = 6
         '
         'Label5
@@ -458,26 +458,26 @@ Partial Class Form3
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(175, 76)
+        Me.TextBox5.Location = New System.Drawing.Point(185, 76)
         Me.TextBox5.Name = "TextBox5"
         Me.TextBox5.ReadOnly = True
-        Me.TextBox5.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox5.Size = New System.Drawing.Size(73, 20)
         Me.TextBox5.TabIndex = 8
         '
         'TextBox6
         '
-        Me.TextBox6.Location = New System.Drawing.Point(255, 76)
+        Me.TextBox6.Location = New System.Drawing.Point(263, 76)
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.ReadOnly = True
-        Me.TextBox6.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox6.Size = New System.Drawing.Size(73, 20)
         Me.TextBox6.TabIndex = 9
         '
         'TextBox7
         '
-        Me.TextBox7.Location = New System.Drawing.Point(335, 76)
+        Me.TextBox7.Location = New System.Drawing.Point(341, 76)
         Me.TextBox7.Name = "TextBox7"
         Me.TextBox7.ReadOnly = True
-        Me.TextBox7.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox7.Size = New System.Drawing.Size(73, 20)
         Me.TextBox7.TabIndex = 10
         '
         'Label6
@@ -492,31 +492,31 @@ Partial Class Form3
         'ComboBox1
         '
         Me.ComboBox1.FormattingEnabled = True
-        Me.ComboBox1.Location = New System.Drawing.Point(175, 103)
+        Me.ComboBox1.Location = New System.Drawing.Point(185, 103)
         Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.Size = New System.Drawing.Size(75, 21)
+        Me.ComboBox1.Size = New System.Drawing.Size(73, 21)
         Me.ComboBox1.TabIndex = 12
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(255, 103)
+        Me.TextBox8.Location = New System.Drawing.Point(263, 103)
         Me.TextBox8.Name = "TextBox8"
         Me.TextBox8.ReadOnly = True
-        Me.TextBox8.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox8.Size = New System.Drawing.Size(73, 20)
         Me.TextBox8.TabIndex = 13
         '
         'TextBox78
         '
-        Me.TextBox78.Location = New System.Drawing.Point(335, 103)
+        Me.TextBox78.Location = New System.Drawing.Point(341, 103)
         Me.TextBox78.Name = "TextBox78"
         Me.TextBox78.ReadOnly = True
-        Me.TextBox78.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox78.Size = New System.Drawing.Size(73, 20)
         Me.TextBox78.TabIndex = 14
         '
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(175, 136)
+        Me.Label7.Location = New System.Drawing.Point(185, 136)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(34, 13)
         Me.Label7.TabIndex = 15
@@ -525,7 +525,7 @@ Partial Class Form3
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(255, 136)
+        Me.Label8.Location = New System.Drawing.Point(263, 136)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(50, 13)
         Me.Label8.TabIndex = 16
@@ -534,7 +534,7 @@ Partial Class Form3
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(335, 136)
+        Me.Label9.Location = New System.Drawing.Point(341, 136)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(45, 13)
         Me.Label9.TabIndex = 17
@@ -543,7 +543,7 @@ Partial Class Form3
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(415, 136)
+        Me.Label10.Location = New System.Drawing.Point(419, 136)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(45, 13)
         Me.Label10.TabIndex = 18
@@ -560,34 +560,34 @@ Partial Class Form3
         '
         'TextBox52
         '
-        Me.TextBox52.Location = New System.Drawing.Point(175, 154)
+        Me.TextBox52.Location = New System.Drawing.Point(185, 154)
         Me.TextBox52.Name = "TextBox52"
         Me.TextBox52.ReadOnly = True
-        Me.TextBox52.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox52.Size = New System.Drawing.Size(73, 20)
         Me.TextBox52.TabIndex = 20
         '
         'TextBox53
         '
-        Me.TextBox53.Location = New System.Drawing.Point(255, 154)
+        Me.TextBox53.Location = New System.Drawing.Point(263, 154)
         Me.TextBox53.Name = "TextBox53"
         Me.TextBox53.ReadOnly = True
-        Me.TextBox53.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox53.Size = New System.Drawing.Size(73, 20)
         Me.TextBox53.TabIndex = 21
         '
         'TextBox54
         '
-        Me.TextBox54.Location = New System.Drawing.Point(335, 154)
+        Me.TextBox54.Location = New System.Drawing.Point(341, 154)
         Me.TextBox54.Name = "TextBox54"
         Me.TextBox54.ReadOnly = True
-        Me.TextBox54.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox54.Size = New System.Drawing.Size(73, 20)
         Me.TextBox54.TabIndex = 22
         '
         'TextBox55
         '
-        Me.TextBox55.Location = New System.Drawing.Point(415, 154)
+        Me.TextBox55.Location = New System.Drawing.Point(419, 154)
         Me.TextBox55.Name = "TextBox55"
         Me.TextBox55.ReadOnly = True
-        Me.TextBox55.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox55.Size = New System.Drawing.Size(73, 20)
         Me.TextBox55.TabIndex = 23
         '
         'Label12
@@ -601,40 +601,40 @@ Partial Class Form3
         '
         'TextBox59
         '
-        Me.TextBox59.Location = New System.Drawing.Point(175, 181)
+        Me.TextBox59.Location = New System.Drawing.Point(185, 181)
         Me.TextBox59.Name = "TextBox59"
         Me.TextBox59.ReadOnly = True
-        Me.TextBox59.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox59.Size = New System.Drawing.Size(73, 20)
         Me.TextBox59.TabIndex = 25
         '
         'TextBox58
         '
-        Me.TextBox58.Location = New System.Drawing.Point(255, 181)
+        Me.TextBox58.Location = New System.Drawing.Point(263, 181)
         Me.TextBox58.Name = "TextBox58"
         Me.TextBox58.ReadOnly = True
-        Me.TextBox58.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox58.Size = New System.Drawing.Size(73, 20)
         Me.TextBox58.TabIndex = 26
         '
         'TextBox57
         '
-        Me.TextBox57.Location = New System.Drawing.Point(335, 181)
+        Me.TextBox57.Location = New System.Drawing.Point(341, 181)
         Me.TextBox57.Name = "TextBox57"
         Me.TextBox57.ReadOnly = True
-        Me.TextBox57.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox57.Size = New System.Drawing.Size(73, 20)
         Me.TextBox57.TabIndex = 27
         '
         'TextBox56
         '
-        Me.TextBox56.Location = New System.Drawing.Point(415, 181)
+        Me.TextBox56.Location = New System.Drawing.Point(419, 181)
         Me.TextBox56.Name = "TextBox56"
         Me.TextBox56.ReadOnly = True
-        Me.TextBox56.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox56.Size = New System.Drawing.Size(73, 20)
         Me.TextBox56.TabIndex = 28
         '
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(175, 214)
+        Me.Label13.Location = New System.Drawing.Point(185, 214)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(56, 13)
         Me.Label13.TabIndex = 29
@@ -643,7 +643,7 @@ Partial Class Form3
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(255, 214)
+        Me.Label14.Location = New System.Drawing.Point(263, 214)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(62, 13)
         Me.Label14.TabIndex = 30
@@ -652,7 +652,7 @@ Partial Class Form3
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(335, 214)
+        Me.Label15.Location = New System.Drawing.Point(341, 214)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(62, 13)
         Me.Label15.TabIndex = 31
@@ -661,7 +661,7 @@ Partial Class Form3
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(415, 214)
+        Me.Label16.Location = New System.Drawing.Point(419, 214)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(67, 13)
         Me.Label16.TabIndex = 32
@@ -678,18 +678,18 @@ Partial Class Form3
         '
         'TextBox79
         '
-        Me.TextBox79.Location = New System.Drawing.Point(175, 232)
+        Me.TextBox79.Location = New System.Drawing.Point(185, 232)
         Me.TextBox79.Name = "TextBox79"
         Me.TextBox79.ReadOnly = True
-        Me.TextBox79.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox79.Size = New System.Drawing.Size(73, 20)
         Me.TextBox79.TabIndex = 34
         '
         'TextBox81
         '
-        Me.TextBox81.Location = New System.Drawing.Point(335, 232)
+        Me.TextBox81.Location = New System.Drawing.Point(341, 232)
         Me.TextBox81.Name = "TextBox81"
         Me.TextBox81.ReadOnly = True
-        Me.TextBox81.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox81.Size = New System.Drawing.Size(73, 20)
         Me.TextBox81.TabIndex = 35
         '
         'Label18
@@ -703,18 +703,18 @@ Partial Class Form3
         '
         'TextBox83
         '
-        Me.TextBox83.Location = New System.Drawing.Point(175, 259)
+        Me.TextBox83.Location = New System.Drawing.Point(185, 259)
         Me.TextBox83.Name = "TextBox83"
         Me.TextBox83.ReadOnly = True
-        Me.TextBox83.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox83.Size = New System.Drawing.Size(73, 20)
         Me.TextBox83.TabIndex = 37
         '
         'TextBox85
         '
-        Me.TextBox85.Location = New System.Drawing.Point(335, 259)
+        Me.TextBox85.Location = New System.Drawing.Point(341, 259)
         Me.TextBox85.Name = "TextBox85"
         Me.TextBox85.ReadOnly = True
-        Me.TextBox85.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox85.Size = New System.Drawing.Size(73, 20)
         Me.TextBox85.TabIndex = 38
         '
         'Label19
@@ -728,18 +728,18 @@ Partial Class Form3
         '
         'TextBox51
         '
-        Me.TextBox51.Location = New System.Drawing.Point(175, 286)
+        Me.TextBox51.Location = New System.Drawing.Point(185, 286)
         Me.TextBox51.Name = "TextBox51"
         Me.TextBox51.ReadOnly = True
-        Me.TextBox51.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox51.Size = New System.Drawing.Size(73, 20)
         Me.TextBox51.TabIndex = 40
         '
         'TextBox77
         '
-        Me.TextBox77.Location = New System.Drawing.Point(335, 286)
+        Me.TextBox77.Location = New System.Drawing.Point(341, 286)
         Me.TextBox77.Name = "TextBox77"
         Me.TextBox77.ReadOnly = True
-        Me.TextBox77.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox77.Size = New System.Drawing.Size(73, 20)
         Me.TextBox77.TabIndex = 41
         '
         'Label20
@@ -753,34 +753,34 @@ Partial Class Form3
         '
         'TextBox90
         '
-        Me.TextBox90.Location = New System.Drawing.Point(175, 313)
+        Me.TextBox90.Location = New System.Drawing.Point(185, 313)
         Me.TextBox90.Name = "TextBox90"
         Me.TextBox90.ReadOnly = True
-        Me.TextBox90.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox90.Size = New System.Drawing.Size(73, 20)
         Me.TextBox90.TabIndex = 43
         '
         'TextBox89
         '
-        Me.TextBox89.Location = New System.Drawing.Point(255, 313)
+        Me.TextBox89.Location = New System.Drawing.Point(263, 313)
         Me.TextBox89.Name = "TextBox89"
         Me.TextBox89.ReadOnly = True
-        Me.TextBox89.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox89.Size = New System.Drawing.Size(73, 20)
         Me.TextBox89.TabIndex = 44
         '
         'TextBox88
         '
-        Me.TextBox88.Location = New System.Drawing.Point(335, 313)
+        Me.TextBox88.Location = New System.Drawing.Point(341, 313)
         Me.TextBox88.Name = "TextBox88"
         Me.TextBox88.ReadOnly = True
-        Me.TextBox88.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox88.Size = New System.Drawing.Size(73, 20)
         Me.TextBox88.TabIndex = 45
         '
         'TextBox87
         '
-        Me.TextBox87.Location = New System.Drawing.Point(415, 313)
+        Me.TextBox87.Location = New System.Drawing.Point(419, 313)
         Me.TextBox87.Name = "TextBox87"
         Me.TextBox87.ReadOnly = True
-        Me.TextBox87.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox87.Size = New System.Drawing.Size(73, 20)
         Me.TextBox87.TabIndex = 46
         '
         'Label21
@@ -794,34 +794,34 @@ Partial Class Form3
         '
         'TextBox94
         '
-        Me.TextBox94.Location = New System.Drawing.Point(175, 340)
+        Me.TextBox94.Location = New System.Drawing.Point(185, 340)
         Me.TextBox94.Name = "TextBox94"
         Me.TextBox94.ReadOnly = True
-        Me.TextBox94.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox94.Size = New System.Drawing.Size(73, 20)
         Me.TextBox94.TabIndex = 48
         '
         'TextBox93
         '
-        Me.TextBox93.Location = New System.Drawing.Point(255, 340)
+        Me.TextBox93.Location = New System.Drawing.Point(263, 340)
         Me.TextBox93.Name = "TextBox93"
         Me.TextBox93.ReadOnly = True
-        Me.TextBox93.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox93.Size = New System.Drawing.Size(73, 20)
         Me.TextBox93.TabIndex = 49
         '
         'TextBox92
         '
-        Me.TextBox92.Location = New System.Drawing.Point(335, 340)
+        Me.TextBox92.Location = New System.Drawing.Point(341, 340)
         Me.TextBox92.Name = "TextBox92"
         Me.TextBox92.ReadOnly = True
-        Me.TextBox92.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox92.Size = New System.Drawing.Size(73, 20)
         Me.TextBox92.TabIndex = 50
         '
         'TextBox91
         '
-        Me.TextBox91.Location = New System.Drawing.Point(415, 340)
+        Me.TextBox91.Location = New System.Drawing.Point(419, 340)
         Me.TextBox91.Name = "TextBox91"
         Me.TextBox91.ReadOnly = True
-        Me.TextBox91.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox91.Size = New System.Drawing.Size(73, 20)
         Me.TextBox91.TabIndex = 51
         '
         'Label22
@@ -835,34 +835,34 @@ Partial Class Form3
         '
         'TextBox73
         '
-        Me.TextBox73.Location = New System.Drawing.Point(175, 367)
+        Me.TextBox73.Location = New System.Drawing.Point(185, 367)
         Me.TextBox73.Name = "TextBox73"
         Me.TextBox73.ReadOnly = True
-        Me.TextBox73.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox73.Size = New System.Drawing.Size(73, 20)
         Me.TextBox73.TabIndex = 53
         '
         'TextBox69
         '
-        Me.TextBox69.Location = New System.Drawing.Point(255, 367)
+        Me.TextBox69.Location = New System.Drawing.Point(263, 367)
         Me.TextBox69.Name = "TextBox69"
         Me.TextBox69.ReadOnly = True
-        Me.TextBox69.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox69.Size = New System.Drawing.Size(73, 20)
         Me.TextBox69.TabIndex = 54
         '
         'TextBox72
         '
-        Me.TextBox72.Location = New System.Drawing.Point(335, 367)
+        Me.TextBox72.Location = New System.Drawing.Point(341, 367)
         Me.TextBox72.Name = "TextBox72"
         Me.TextBox72.ReadOnly = True
-        Me.TextBox72.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox72.Size = New System.Drawing.Size(73, 20)
         Me.TextBox72.TabIndex = 55
         '
         'TextBox68
         '
-        Me.TextBox68.Location = New System.Drawing.Point(415, 367)
+        Me.TextBox68.Location = New System.Drawing.Point(419, 367)
         Me.TextBox68.Name = "TextBox68"
         Me.TextBox68.ReadOnly = True
-        Me.TextBox68.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox68.Size = New System.Drawing.Size(73, 20)
         Me.TextBox68.TabIndex = 56
         '
         'Label23
@@ -876,34 +876,34 @@ Partial Class Form3
         '
         'TextBox67
         '
-        Me.TextBox67.Location = New System.Drawing.Point(175, 394)
+        Me.TextBox67.Location = New System.Drawing.Point(185, 394)
         Me.TextBox67.Name = "TextBox67"
         Me.TextBox67.ReadOnly = True
-        Me.TextBox67.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox67.Size = New System.Drawing.Size(73, 20)
         Me.TextBox67.TabIndex = 58
         '
         'TextBox63
         '
-        Me.TextBox63.Location = New System.Drawing.Point(255, 394)
+        Me.TextBox63.Location = New System.Drawing.Point(263, 394)
         Me.TextBox63.Name = "TextBox63"
         Me.TextBox63.ReadOnly = True
-        Me.TextBox63.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox63.Size = New System.Drawing.Size(73, 20)
         Me.TextBox63.TabIndex = 59
         '
         'TextBox66
         '
-        Me.TextBox66.Location = New System.Drawing.Point(335, 394)
+        Me.TextBox66.Location = New System.Drawing.Point(341, 394)
         Me.TextBox66.Name = "TextBox66"
         Me.TextBox66.ReadOnly = True
-        Me.TextBox66.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox66.Size = New System.Drawing.Size(73, 20)
         Me.TextBox66.TabIndex = 60
         '
         'TextBox62
         '
-        Me.TextBox62.Location = New System.Drawing.Point(415, 394)
+        Me.TextBox62.Location = New System.Drawing.Point(419, 394)
         Me.TextBox62.Name = "TextBox62"
         Me.TextBox62.ReadOnly = True
-        Me.TextBox62.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox62.Size = New System.Drawing.Size(73, 20)
         Me.TextBox62.TabIndex = 61
         '
         'Label24
@@ -917,34 +917,34 @@ Partial Class Form3
         '
         'TextBox65
         '
-        Me.TextBox65.Location = New System.Drawing.Point(175, 421)
+        Me.TextBox65.Location = New System.Drawing.Point(185, 421)
         Me.TextBox65.Name = "TextBox65"
         Me.TextBox65.ReadOnly = True
-        Me.TextBox65.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox65.Size = New System.Drawing.Size(73, 20)
         Me.TextBox65.TabIndex = 63
         '
         'TextBox61
         '
-        Me.TextBox61.Location = New System.Drawing.Point(255, 421)
+        Me.TextBox61.Location = New System.Drawing.Point(263, 421)
         Me.TextBox61.Name = "TextBox61"
         Me.TextBox61.ReadOnly = True
-        Me.TextBox61.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox61.Size = New System.Drawing.Size(73, 20)
         Me.TextBox61.TabIndex = 64
         '
         'TextBox64
         '
-        Me.TextBox64.Location = New System.Drawing.Point(335, 421)
+        Me.TextBox64.Location = New System.Drawing.Point(341, 421)
         Me.TextBox64.Name = "TextBox64"
         Me.TextBox64.ReadOnly = True
-        Me.TextBox64.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox64.Size = New System.Drawing.Size(73, 20)
         Me.TextBox64.TabIndex = 65
         '
         'TextBox60
         '
-        Me.TextBox60.Location = New System.Drawing.Point(415, 421)
+        Me.TextBox60.Location = New System.Drawing.Point(419, 421)
         Me.TextBox60.Name = "TextBox60"
         Me.TextBox60.ReadOnly = True
-        Me.TextBox60.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox60.Size = New System.Drawing.Size(73, 20)
         Me.TextBox60.TabIndex = 66
         '
         'Label25
@@ -958,34 +958,34 @@ Partial Class Form3
         '
         'TextBox75
         '
-        Me.TextBox75.Location = New System.Drawing.Point(175, 448)
+        Me.TextBox75.Location = New System.Drawing.Point(185, 448)
         Me.TextBox75.Name = "TextBox75"
         Me.TextBox75.ReadOnly = True
-        Me.TextBox75.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox75.Size = New System.Drawing.Size(73, 20)
         Me.TextBox75.TabIndex = 68
         '
         'TextBox71
         '
-        Me.TextBox71.Location = New System.Drawing.Point(255, 448)
+        Me.TextBox71.Location = New System.Drawing.Point(263, 448)
         Me.TextBox71.Name = "TextBox71"
         Me.TextBox71.ReadOnly = True
-        Me.TextBox71.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox71.Size = New System.Drawing.Size(73, 20)
         Me.TextBox71.TabIndex = 69
         '
         'TextBox74
         '
-        Me.TextBox74.Location = New System.Drawing.Point(335, 448)
+        Me.TextBox74.Location = New System.Drawing.Point(341, 448)
         Me.TextBox74.Name = "TextBox74"
         Me.TextBox74.ReadOnly = True
-        Me.TextBox74.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox74.Size = New System.Drawing.Size(73, 20)
         Me.TextBox74.TabIndex = 70
         '
         'TextBox70
         '
-        Me.TextBox70.Location = New System.Drawing.Point(415, 448)
+        Me.TextBox70.Location = New System.Drawing.Point(419, 448)
         Me.TextBox70.Name = "TextBox70"
         Me.TextBox70.ReadOnly = True
-        Me.TextBox70.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox70.Size = New System.Drawing.Size(73, 20)
         Me.TextBox70.TabIndex = 71
         '
         'Label26
@@ -999,18 +999,18 @@ Partial Class Form3
         '
         'TextBox95
         '
-        Me.TextBox95.Location = New System.Drawing.Point(175, 475)
+        Me.TextBox95.Location = New System.Drawing.Point(185, 475)
         Me.TextBox95.Name = "TextBox95"
         Me.TextBox95.ReadOnly = True
-        Me.TextBox95.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox95.Size = New System.Drawing.Size(73, 20)
         Me.TextBox95.TabIndex = 73
         '
         'TextBox96
         '
-        Me.TextBox96.Location = New System.Drawing.Point(255, 475)
+        Me.TextBox96.Location = New System.Drawing.Point(263, 475)
         Me.TextBox96.Name = "TextBox96"
         Me.TextBox96.ReadOnly = True
-        Me.TextBox96.Size = New System.Drawing.Size(75, 20)
+        Me.TextBox96.Size = New System.Drawing.Size(73, 20)
         Me.TextBox96.TabIndex = 74
         '
         'Label27
@@ -1556,9 +1556,9 @@ Partial Class Form3
         '
         'Form3
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1264, 690)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.ClientSize = New System.Drawing.Size(1264, 628)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.NumericUpDown1)
         Me.Controls.Add(Me.Label2)
@@ -1571,6 +1571,7 @@ Partial Class Form3
         Me.Controls.Add(Me.Label50)
         Me.Controls.Add(Me.Label51)
         Me.Name = "Form3"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Clusters"
         CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericUpDown2, System.ComponentModel.ISupportInitialize).EndInit()

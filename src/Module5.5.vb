@@ -582,16 +582,25 @@ jump1:
 
     ''' <summary>
     ''' Mean angle, in degrees, between the normal (vector_i, vector_j, vector_k) of each point and
-    ''' the points' mean normal. Points with no normal (all three components 0) are left out.
+    ''' the points' mean normal. calculvectors fixes a normal's sign only by its Z part, so each
+    ''' normal is turned to the side of the first before the mean is taken, and the angle uses the
+    ''' absolute cosine, as distanciaVectorial does. Points with no normal (all three components 0)
+    ''' are left out; with none left the angle is NaN.
     ''' </summary>
     Private Function angle_normal_mitjana(punts As IEnumerable(Of Integer)) As Double
         Dim amb_normal As List(Of Integer) = punts.Where(Function(p) vector_i(p) <> 0 Or vector_j(p) <> 0 Or vector_k(p) <> 0).ToList()
-        Dim si As Double = amb_normal.Sum(Function(p) vector_i(p))
-        Dim sj As Double = amb_normal.Sum(Function(p) vector_j(p))
-        Dim sk As Double = amb_normal.Sum(Function(p) vector_k(p))
+        If amb_normal.Count = 0 Then Return Double.NaN
+        Dim primer As Integer = amb_normal(0)
+        Dim si, sj, sk As Double
+        For Each p In amb_normal
+            Dim signe As Integer = If(vector_i(p) * vector_i(primer) + vector_j(p) * vector_j(primer) + vector_k(p) * vector_k(primer) < 0, -1, 1)
+            si = si + signe * vector_i(p)
+            sj = sj + signe * vector_j(p)
+            sk = sk + signe * vector_k(p)
+        Next
         Dim suma As Double = 0
         For Each p In amb_normal
-            Dim cosinus As Double = (vector_i(p) * si + vector_j(p) * sj + vector_k(p) * sk) / Math.Sqrt((si ^ 2 + sj ^ 2 + sk ^ 2) * (vector_i(p) ^ 2 + vector_j(p) ^ 2 + vector_k(p) ^ 2))
+            Dim cosinus As Double = Math.Abs(vector_i(p) * si + vector_j(p) * sj + vector_k(p) * sk) / Math.Sqrt((si ^ 2 + sj ^ 2 + sk ^ 2) * (vector_i(p) ^ 2 + vector_j(p) ^ 2 + vector_k(p) ^ 2))
             ' Rounding can take the cosine of equal normals just past 1.
             suma = suma + Math.Acos(Math.Min(1, cosinus)) * 180 / Math.PI
         Next
