@@ -45,23 +45,12 @@ Public Class Form1
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim FileName As String = ChooseFile("Instrumental error file")
-        If FileName Is Nothing Then Exit Sub
-        CSV_FileName2 = FileName
-        status = 1
-        logbytes2 = 0
-        logbytes_st_0 = FileLen(CSV_FileName2)
-        readCSVPoints3_2(CSV_FileName2)
+        If FileName IsNot Nothing Then OpenInstrumental(FileName)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim FileName As String = ChooseFile("Reference cloud")
-        If FileName Is Nothing Then Exit Sub
-        NewProcess(FileName)
-        CSV_Filename1 = FileName
-        status = 0
-        logbytes2 = 0
-        logbytes_st_0 = FileLen(CSV_Filename1)
-        readCSVPoints3_2(CSV_Filename1)
+        If FileName IsNot Nothing Then OpenReference(FileName)
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -71,7 +60,51 @@ Public Class Form1
             ReadMatrix(MatrixName)
         End If
         Dim FileName As String = ChooseFile("Compared cloud")
-        If FileName Is Nothing Then Exit Sub
+        If FileName IsNot Nothing Then OpenCompared(FileName)
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        Dim ReferName As String = ChooseFile("Reference vector file (PCM_1_..._Vector_Refer)")
+        If ReferName Is Nothing Then Exit Sub
+        Dim ComparedName As String = ChooseFile("Compared vector file (PCM_2_..._Vector_Compared)")
+        If ComparedName IsNot Nothing Then OpenVectorFiles(ReferName, ComparedName)
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        Dim FileName As String = ChooseFile("Differences file (PCM_3_..._Differences)")
+        If FileName IsNot Nothing Then OpenDifferences(FileName)
+    End Sub
+
+    ''' <summary>
+    ''' The instrumental error file: Form2 shows its first line, and its Statistics button reads
+    ''' the column set to "Difference".
+    ''' </summary>
+    Friend Sub OpenInstrumental(FileName As String)
+        CSV_FileName2 = FileName
+        status = 1
+        logbytes2 = 0
+        logbytes_st_0 = FileLen(CSV_FileName2)
+        readCSVPoints3_2(CSV_FileName2)
+    End Sub
+
+    ''' <summary>
+    ''' The reference cloud starts a new process; Form2 shows its first line, and its OK button
+    ''' reads it.
+    ''' </summary>
+    Friend Sub OpenReference(FileName As String)
+        NewProcess(FileName)
+        CSV_Filename1 = FileName
+        status = 0
+        logbytes2 = 0
+        logbytes_st_0 = FileLen(CSV_Filename1)
+        readCSVPoints3_2(CSV_Filename1)
+    End Sub
+
+    ''' <summary>
+    ''' The compared cloud, read after the reference; Form2 shows its first line, and its OK
+    ''' button reads it.
+    ''' </summary>
+    Friend Sub OpenCompared(FileName As String)
         CSV_FileName2 = FileName
         status = 1
         logbytes2 = 0
@@ -79,11 +112,10 @@ Public Class Form1
         readCSVPoints3_2(CSV_FileName2)
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim ReferName As String = ChooseFile("Reference vector file (PCM_1_..._Vector_Refer)")
-        If ReferName Is Nothing Then Exit Sub
-        Dim ComparedName As String = ChooseFile("Compared vector file (PCM_2_..._Vector_Compared)")
-        If ComparedName Is Nothing Then Exit Sub
+    ''' <summary>
+    ''' The vector files written by the normals step, read back in a new process.
+    ''' </summary>
+    Friend Sub OpenVectorFiles(ReferName As String, ComparedName As String)
         NewProcess(ReferName)
         CSV_FileName3 = ReferName
         status = 2
@@ -98,9 +130,11 @@ Public Class Form1
         dimensionarmodel()
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim FileName As String = ChooseFile("Differences file (PCM_3_..._Differences)")
-        If FileName Is Nothing Then Exit Sub
+    ''' <summary>
+    ''' The differences file written by the differences step, read back in a new process and
+    ''' binned in the grid that the cluster step searches.
+    ''' </summary>
+    Friend Sub OpenDifferences(FileName As String)
         NewProcess(FileName)
         CSV_FileName5 = FileName
         status = 4
@@ -108,7 +142,6 @@ Public Class Form1
         logbytes_st_0 = FileLen(CSV_FileName5)
         readCSVPoints4(CSV_FileName5)
         dimensionarmodel()
-        ' The cluster step searches the grid, so the points read are binned at once.
         status = 0
         carregarmodels()
     End Sub

@@ -324,14 +324,15 @@ Module Module1
         mediapatch = Difyr.Average
 
         'desviació standard
+        StdDeviationPatch = 0
         For k = 0 To Difyr.Count - 1
             StdDeviationPatch = StdDeviationPatch + ((mediapatch - Difyr(k)) ^ 2)
 
         Next
 
         ' The divisor is Count - 2. With two values it is zero and with one it is negative, giving
-        ' Infinity or NaN rather than an exception. Example, with StdDeviationPatch zero on entry:
-        ' differences 1, 2, 3 give mean 2, squared sum 2, 2 / 1, root 1.4142136.
+        ' Infinity or NaN rather than an exception. Example: differences 1, 2, 3 give mean 2,
+        ' squared sum 2, 2 / 1, root 1.4142136.
         StdDeviationPatch = Math.Sqrt(StdDeviationPatch / (Difyr.Count - 2))
 
         ' Format uses the current culture's decimal separator, as does the implicit conversion
