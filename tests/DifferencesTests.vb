@@ -32,19 +32,22 @@ Public Class DifferencesTests
         Assert.Equal("1200", lines(11).Trim())
         Dim differences = Difyr.ToList(), matches = ClusterItem.ToList()
 
-        Main.OpenDifferences(file)
+        ' Each reading is a new process, which leaves nothing of the one before.
+        For Each reading In {1, 2}
+            Main.OpenDifferences(file)
 
-        Assert.Equal(differences.Select(Function(d) Math.Round(d, 9)), Difyr.Select(Function(d) Math.Round(d, 9)))
-        Assert.Equal(matches, ClusterItem)
-        Assert.True(Main.Button7.Enabled)
-        ' Every reference point read is binned in the grid that the cluster step searches.
-        Dim binned = 0
-        For i = 0 To amplex
-            For j = 0 To ampley
-                binned += contadomax(i)(j).Sum()
+            Assert.Equal(differences.Select(Function(d) Math.Round(d, 9)), Difyr.Select(Function(d) Math.Round(d, 9)))
+            Assert.Equal(matches, ClusterItem)
+            Assert.True(Main.Button7.Enabled)
+            ' Every reference point read is binned in the grid that the cluster step searches.
+            Dim binned = 0
+            For i = 0 To amplex
+                For j = 0 To ampley
+                    binned += contadomax(i)(j).Sum()
+                Next
             Next
+            Assert.Equal(1200, binned)
         Next
-        Assert.Equal(1200, binned)
     End Sub
 
     <Fact>
