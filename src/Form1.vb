@@ -132,7 +132,8 @@ Public Class Form1
 
     ''' <summary>
     ''' The differences file written by the differences step, read back in a new process and
-    ''' binned in the grid that the cluster step searches.
+    ''' binned in the grid that the cluster step searches. Its limits come from its differences
+    ''' as the differences step computes them.
     ''' </summary>
     Friend Sub OpenDifferences(FileName As String)
         NewProcess(FileName)
@@ -141,6 +142,7 @@ Public Class Form1
         logbytes2 = 0
         logbytes_st_0 = FileLen(CSV_FileName5)
         readCSVPoints4(CSV_FileName5)
+        NormalDistribution2()
         dimensionarmodel()
         status = 0
         carregarmodels()
@@ -159,6 +161,8 @@ Public Class Form1
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        ' Own limits typed after the differences were computed or loaded.
+        If RadioButton4.Checked Then NormalDistribution2()
         savclusters3()
         buildclusters()
     End Sub

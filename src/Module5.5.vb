@@ -566,7 +566,7 @@ jump1:
         PrintLine(5, "Number of clusters: " & MLNumberCluster.Count)
         If processtatus = 0 Then
             Form1.Button8.Enabled = True
-            Form1.Button9.Enabled = True
+            Form1.Button9.Enabled = MLNumberCluster.Count > 0
         End If
     End Sub
 

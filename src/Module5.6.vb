@@ -157,6 +157,7 @@ Partial Module Module5
         Form1.NumericUpDown9.Refresh()
         Form1.NumericUpDown10.Value = 0
         Form1.NumericUpDown10.Refresh()
+        Form1.Button9.Enabled = False
         status = 1
 
         Predomini1.Clear()

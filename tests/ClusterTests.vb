@@ -36,6 +36,56 @@ Public Class ClusterTests
         Assert.True(Main.Button9.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub DifferencesFile_GivesTheLimitsAndClustersOfTheStepThatWroteIt()
+        Dim folder = Start()
+        RunDifferences(folder, AddressOf PatchesAB)
+        Main.Button7.PerformClick()
+        Dim file = ProjectFile("PCM_3_Project_Differences.txt")
+        Dim limits = {LimitInferior, LimitSuperior}
+        Dim shown = {Main.NumericUpDown9.Value, Main.NumericUpDown10.Value, Main.Label54.Text, Main.Label55.Text}
+        Dim clusters = MLNumberCluster.ToList()
+        Dim other = Path.Combine(folder, "other")
+        Directory.CreateDirectory(other)
+
+        ' Loaded after another project's differences, whose limits differ, then first thing after
+        ' a fresh start, whose limits are 0 and 0.
+        For Each fresh In {False, True}
+            If fresh Then Start() Else RunDifferences(other, AddressOf PatchA)
+            Assert.NotEqual(limits(0), LimitInferior)
+
+            Main.OpenDifferences(file)
+            Main.Button7.PerformClick()
+
+            Assert.Equal(limits(0), LimitInferior, 9)
+            Assert.Equal(limits(1), LimitSuperior, 9)
+            Assert.Equal(shown, {Main.NumericUpDown9.Value, Main.NumericUpDown10.Value, Main.Label54.Text, Main.Label55.Text})
+            Assert.Equal(clusters, MLNumberCluster)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub OwnLimitsTypedAfterLoading_AreTaken_AndNoClusterLeavesTheViewerDisabled()
+        Dim folder = Start()
+        RunDifferences(folder, AddressOf PatchesAB)
+        Main.Button7.PerformClick()
+        Assert.True(Main.Button9.Enabled)
+
+        ' A new process clears the clusters.
+        Main.OpenDifferences(ProjectFile("PCM_3_Project_Differences.txt"))
+        Assert.False(Main.Button9.Enabled)
+        Main.Button7.PerformClick()
+        Assert.True(Main.Button9.Enabled)
+        Main.RadioButton4.Checked = True
+        Main.NumericUpDown9.Value = -1D
+        Main.NumericUpDown10.Value = 1D
+        Main.Button7.PerformClick()
+
+        Assert.Equal({-1.0, 1.0}, {LimitInferior, LimitSuperior})
+        Assert.Equal("0", Main.Label57.Text)
+        Assert.False(Main.Button9.Enabled)
+    End Sub
+
     <Theory>
     <InlineData(0.5, 1)>
     <InlineData(0.3, 2)>

@@ -36,6 +36,8 @@ Friend Module TestData
         ResetVariablesRead()
         CSV_FileName2 = Nothing
         status = 9999
+        LimitInferior = 0
+        LimitSuperior = 0
         Main.Show()
         Dim folder = Path.Combine(Path.GetTempPath(), "Projecte170Tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
