@@ -161,8 +161,8 @@ Public Class Form1
     End Sub
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
-        ' Own limits typed after the differences were computed or loaded.
-        If RadioButton4.Checked Then NormalDistribution2()
+        ' The limits as chosen now: computed, or own limits typed after the differences.
+        NormalDistribution2()
         savclusters3()
         buildclusters()
     End Sub

@@ -65,7 +65,7 @@ Public Class ClusterTests
     End Sub
 
     <Fact>
-    Public Sub OwnLimitsTypedAfterLoading_AreTaken_AndNoClusterLeavesTheViewerDisabled()
+    Public Sub LimitsChosenAfterLoading_AreTaken_AndNoClusterLeavesTheViewerDisabled()
         Dim folder = Start()
         RunDifferences(folder, AddressOf PatchesAB)
         Main.Button7.PerformClick()
@@ -84,6 +84,9 @@ Public Class ClusterTests
         Assert.Equal({-1.0, 1.0}, {LimitInferior, LimitSuperior})
         Assert.Equal("0", Main.Label57.Text)
         Assert.False(Main.Button9.Enabled)
+        Main.RadioButton6.Checked = True
+        Main.Button7.PerformClick()
+        Assert.Equal("2", Main.Label57.Text)
     End Sub
 
     <Theory>
