@@ -104,7 +104,7 @@ Partial Public Class Form3
                 TextBox49.Text = G(ClusterItem(PuntosFinales(valorinicial + NumericUpDown2.Value - 1)))
                 TextBox48.Text = B(ClusterItem(PuntosFinales(valorinicial + NumericUpDown2.Value - 1)))
 
-                TextBox47.Text = Format(Intensity(ClusterItem(PuntosFinales(valorinicial + NumericUpDown2.Value - 1))), "0,00")
+                TextBox47.Text = Format(Intensity(ClusterItem(PuntosFinales(valorinicial + NumericUpDown2.Value - 1))), "0.00")
         End Select
         TextBox19.Text = Format(orien(ClusterItem(PuntosFinales(valorinicial + NumericUpDown2.Value - 1))), "0.00")
         TextBox18.Text = Format(pend(ClusterItem(PuntosFinales(valorinicial + NumericUpDown2.Value - 1))), "0.00")

@@ -330,10 +330,9 @@ Module Module1
 
         Next
 
-        ' The divisor is Count - 2. With two values it is zero and with one it is negative, giving
-        ' Infinity or NaN rather than an exception. Example: differences 1, 2, 3 give mean 2,
-        ' squared sum 2, 2 / 1, root 1.4142136.
-        StdDeviationPatch = Math.Sqrt(StdDeviationPatch / (Difyr.Count - 2))
+        ' The sample deviation, divisor Count - 1. With one value it is zero, giving NaN rather
+        ' than an exception. Example: differences 1, 2, 3 give mean 2, squared sum 2, 2 / 2, root 1.
+        StdDeviationPatch = Math.Sqrt(StdDeviationPatch / (Difyr.Count - 1))
 
         ' Format uses the current culture's decimal separator, as does the implicit conversion
         ' back to Double when the text is read. Writing and reading must therefore run under the

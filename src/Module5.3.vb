@@ -283,9 +283,9 @@ Partial Module Module5
                         ReDim escollits(0)
                     End If
                 Next
-                ' This does not depend on j2. It gives 1 at i2 = 0, 50.5 at i2 = 1 and 90.1 at
-                ' i2 = 9.
-                Form1.ProgressBar1.Value = (i2 * 100 + 1) / (i2 + 1)
+                ' This does not depend on j2. It tracks the rows of i2: with amplex = 9 it gives 0 at
+                ' i2 = 0, 10 at i2 = 1 and 90 at i2 = 9.
+                Form1.ProgressBar1.Value = (i2 * 100 + 1) / (amplex + 1)
             Next
             ' After the inner loops finish, j2 and k2 are one past their limits. The value
             ' therefore runs from 20 towards 40, reaching 38 at the last i2 when amplex = 9.

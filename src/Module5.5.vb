@@ -67,9 +67,9 @@ Partial Module Module5
             ang3 = 2 * Math.PI + ang3
         End If
 
-        ' sentit is -1 when m lies within 90° of the direction to the origin. It sets the sign of
-        ' the normal distance stored later.
-        If Math.Abs(ang3 - ang2) < (Math.PI / 2) Then
+        ' sentit is -1 when m lies within 90° of the direction to the origin, on either side of
+        ' bearing 0. It sets the sign of the normal distance stored later.
+        If Math.Abs(ang3 - ang2) < (Math.PI / 2) Or Math.Abs(ang3 - ang2) > (3 * Math.PI / 2) Then
             sentit = -1
         Else
             sentit = 1
@@ -77,10 +77,10 @@ Partial Module Module5
 
         ' A candidate passes only if its normal offset is below NumericUpDown7. A lateral distance
         ' up to NumericUpDown5 always passes; beyond that, the allowed lateral distance starts at
-        ' NumericUpDown5 and grows with SegonPunt.
+        ' NumericUpDown5 and grows with SegonPunt, reaching NumericUpDown6 at NumericUpDown7.
         If SegonPunt < Form1.NumericUpDown7.Value Then
             If PrimerPunt > Form1.NumericUpDown5.Value Then
-                PR7 = Form1.NumericUpDown5.Value + SegonPunt * Math.Tan(Math.Atan(Form1.NumericUpDown6.Value - Form1.NumericUpDown5.Value) / Form1.NumericUpDown7.Value)
+                PR7 = Form1.NumericUpDown5.Value + SegonPunt * Math.Tan(Math.Atan((Form1.NumericUpDown6.Value - Form1.NumericUpDown5.Value) / Form1.NumericUpDown7.Value))
 
                 If PrimerPunt > PR7 Then
                     ValidDistance = False
@@ -125,8 +125,9 @@ Partial Module Module5
             If dotInProduct = 0 And modul = 0 Then
                 ang = 0
             Else
-                ' A zero component in either normal sets the angle to 0 instead of computing it.
-                If (vector_i(n) * vector_j(n) * vector_k(n)) = 0 Or (vector_i(m) * vector_j(m) * vector_k(m)) = 0 Then
+                ' A zero normal (all three components 0) in either point sets the angle to 0 instead
+                ' of computing it.
+                If (vector_i(n) ^ 2 + vector_j(n) ^ 2 + vector_k(n) ^ 2) = 0 Or (vector_i(m) ^ 2 + vector_j(m) ^ 2 + vector_k(m) ^ 2) = 0 Then
                     ang = 0
                 Else
 
@@ -154,7 +155,7 @@ Partial Module Module5
             If dotInProduct = 0 And modul = 0 Then
                 ang = 0
             Else
-                If (vector_i(n) * vector_j(n) * vector_k(n)) = 0 Or (vector_i(m) * vector_j(m) * vector_k(m)) = 0 Then
+                If (vector_i(n) ^ 2 + vector_j(n) ^ 2 + vector_k(n) ^ 2) = 0 Or (vector_i(m) ^ 2 + vector_j(m) ^ 2 + vector_k(m) ^ 2) = 0 Then
                     ang = 0
                 Else
                     ang = Math.Abs((vector_i(n) * vector_i(m) + vector_j(n) * vector_j(m) + vector_k(n) * vector_k(m)) / (Math.Sqrt(vector_i(n) * vector_i(n) + vector_j(n) * vector_j(n) + vector_k(n) * vector_k(n)) * Math.Sqrt(vector_i(m) * vector_i(m) + vector_j(m) * vector_j(m) + vector_k(m) * vector_k(m))))
@@ -196,12 +197,11 @@ Partial Module Module5
                 zeroSum = zeroSum + 1
             End If
         Next
-        ' Exact zero differences are left out of the divisor count. The numerator is unaffected,
-        ' since zeros add nothing to the sum.
+        ' Exact zero differences are left out of the mean and the deviation, and of their count.
         mean = Difyr.Sum / (NumberPointsReference - zeroSum)
 
         For i = 0 To NumberPointsReference - 1
-            sum = ((Difyr(i) - mean) ^ 2) + sum
+            If Difyr(i) <> 0 Then sum = ((Difyr(i) - mean) ^ 2) + sum
 
         Next
 
@@ -243,10 +243,9 @@ Partial Module Module5
         LimiteRoot2 = (-B + Math.Sqrt(B ^ 2 - (A * C * 4))) / (2 * A)
 
         If Form1.RadioButton4.Checked = False Then
-            ' A negative first root becomes the lower limit; otherwise the roots are swapped. This
-            ' ordering assumes the roots lie on either side of zero.
+            ' The smaller root becomes the lower limit, wherever the roots lie.
             Select Case LimiteRoot1
-                Case Is < 0
+                Case Is < LimiteRoot2
                     LimitInferior = LimiteRoot1
                     LimitSuperior = LimiteRoot2
                 Case Else
@@ -401,7 +400,9 @@ Partial Module Module5
                                         GoTo jump1
                                 End Select
 
-
+                                ' Each run starts the point's sums again.
+                                averageDif(pcv) = 0
+                                standart(pcv) = 0
                                 For count = 0 To seleccio
                                     Select Case Predomini1(escollits(count))
                                         Case 0
@@ -420,7 +421,7 @@ Partial Module Module5
                                     standart(pcv) = ((averageDif(pcv) - Difyr(escollits(numdeces))) ^ 2) + standart(pcv)
                                 Next
 
-                                standart(pcv) = Math.Sqrt(standart(pcv)) / (seleccio + 1)
+                                standart(pcv) = Math.Sqrt(standart(pcv) / (seleccio + 1))
 
 jump1:
                                 Predomini2_0(pcv) = (p0 * 100) / (seleccio + 1)

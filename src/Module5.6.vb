@@ -6,51 +6,51 @@ Partial Module Module5
         'Pas 2 Llegir fitxer i preparar arrays
         Dim str As String = Nothing
         Dim index As Integer = -1
-        Dim file As System.IO.StreamReader
-        file = System.IO.File.OpenText(CSV_FileName2)
+        Using file As System.IO.StreamReader = System.IO.File.OpenText(CSV_FileName2)
 
-        Dim comboselection As Integer
-        ' If several combos select item 8, the last one checked wins. If none does, column 0 is
-        ' read.
-        If Form2.ComboBox4.SelectedIndex = 8 Then comboselection = 3
-        If Form2.ComboBox5.SelectedIndex = 8 Then comboselection = 4
-        If Form2.ComboBox6.SelectedIndex = 8 Then comboselection = 5
-        If Form2.ComboBox7.SelectedIndex = 8 Then comboselection = 6
-        ' The selections are copied into comboselection before Form2 is closed.
-        Form2.Close()
+            Dim comboselection As Integer
+            ' If several combos select item 8, the last one checked wins. If none does, column 0 is
+            ' read.
+            If Form2.ComboBox4.SelectedIndex = 8 Then comboselection = 3
+            If Form2.ComboBox5.SelectedIndex = 8 Then comboselection = 4
+            If Form2.ComboBox6.SelectedIndex = 8 Then comboselection = 5
+            If Form2.ComboBox7.SelectedIndex = 8 Then comboselection = 6
+            ' The selections are copied into comboselection before Form2 is closed.
+            Form2.Close()
 
-        str = file.ReadLine()
-        ' Contains("") is true for any non-null string, so the loop runs whenever the first line
-        ' exists.
-        If str.Contains("") Then
-            While str IsNot Nothing
-                logbytes2 = str.Length + logbytes2  'Sumem barra de progrés
-                If str.Contains(" ") Then
-                    myPoints = str.Split()
-                    ' Split() with no arguments leaves empty entries between consecutive spaces.
-                    ' This loop packs the non-empty tokens to the front, so "1  2" becomes
-                    ' {"1","2"} with index 1.
-                    For i As Integer = 0 To myPoints.Length - 1
-                        If Not myPoints(i) = "" Then
-                            index = index + 1
-                            myPoints(index) = myPoints(i)
-                        End If
-                    Next
-                    ' myPoints2 holds index + 1 tokens. Each row needs more than comboselection
-                    ' tokens.
-                    ReDim Preserve myPoints2(0 To index)
-                    Array.Copy(myPoints, myPoints2, index + 1)
-                End If
-                Difyr.Add(myPoints2(comboselection).Trim)
-                str = file.ReadLine()
-                ' Reset so the next line packs its tokens from position 0 again.
-                index = -1
-                ' Reading fills the bar up to 90% of the characters counted against logbytes_st_0.
-                ' The rest is left for Estadistica. Line terminators are not counted.
-                Form1.ProgressBar1.Value = (logbytes2 / logbytes_st_0) * 90
-                Form1.ProgressBar2.Value = (logbytes2 / logbytes_st_0) * 90  'Pel que llegeix
-            End While
-        End If
+            str = file.ReadLine()
+            ' Contains("") is true for any non-null string, so the loop runs whenever the first line
+            ' exists.
+            If str.Contains("") Then
+                While str IsNot Nothing
+                    logbytes2 = str.Length + logbytes2  'Sumem barra de progrés
+                    If str.Contains(" ") Then
+                        myPoints = str.Split()
+                        ' Split() with no arguments leaves empty entries between consecutive spaces.
+                        ' This loop packs the non-empty tokens to the front, so "1  2" becomes
+                        ' {"1","2"} with index 1.
+                        For i As Integer = 0 To myPoints.Length - 1
+                            If Not myPoints(i) = "" Then
+                                index = index + 1
+                                myPoints(index) = myPoints(i)
+                            End If
+                        Next
+                        ' myPoints2 holds index + 1 tokens. Each row needs more than comboselection
+                        ' tokens.
+                        ReDim Preserve myPoints2(0 To index)
+                        Array.Copy(myPoints, myPoints2, index + 1)
+                    End If
+                    Difyr.Add(myPoints2(comboselection).Trim)
+                    str = file.ReadLine()
+                    ' Reset so the next line packs its tokens from position 0 again.
+                    index = -1
+                    ' Reading fills the bar up to 90% of the characters counted against logbytes_st_0.
+                    ' The rest is left for Estadistica. Line terminators are not counted.
+                    Form1.ProgressBar1.Value = (logbytes2 / logbytes_st_0) * 90
+                    Form1.ProgressBar2.Value = (logbytes2 / logbytes_st_0) * 90  'Pel que llegeix
+                End While
+            End If
+        End Using
         Form1.ProgressBar1.Value = 100
         Form1.ProgressBar2.Value = (logbytes2 / logbytes_st_0) * 50
         ' Estadistica must run before Difyr is cleared below, because it works on the values
@@ -387,7 +387,8 @@ Module Estereoplot
             node.Y = (half * k) + poscirculeY + half - 2
 
             Dim sb3 As New SolidBrush(color2)
-            Form3.CreateGraphics.FillEllipse(sb3, node.X - 1, node.Y - 1, PointSizeX, PointSizeY)
+            formeGraphics.FillEllipse(sb3, node.X - 1, node.Y - 1, PointSizeX, PointSizeY)
+            sb3.Dispose()
 
             ' A green dot, the compared point ClusterItem(p), is drawn after the blue one.
             Kalfa = -Sin((90 - pend(ClusterItem(p))) * (Math.PI / 180))
@@ -398,7 +399,8 @@ Module Estereoplot
             node.X = (half * j) + poscirculeX + half - 2
             node.Y = (half * k) + poscirculeY + half - 2
             Dim sb As New SolidBrush(color1)
-            Form3.CreateGraphics.FillEllipse(sb, node.X - 1, node.Y - 1, PointSizeX, PointSizeY)
+            formeGraphics.FillEllipse(sb, node.X - 1, node.Y - 1, PointSizeX, PointSizeY)
+            sb.Dispose()
         Next
 
     End Sub

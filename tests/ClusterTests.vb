@@ -27,6 +27,11 @@ Public Class ClusterTests
             Assert.Equal(-MLNegativeVol(0), MLTotalVolume(0))
             Assert.Equal(a * 56, MLArea(1), 9)
             Assert.Equal({"0", "0"}, MLCodi)
+            ' A point's neighbour statistics: the mean and deviation of its neighbours' differences.
+            Dim c = ClusterPoints(0)(0)
+            Dim near = Enumerable.Range(0, 1200).Where(Function(q) q <> c AndAlso Math.Sqrt((cX(c) - cX(q)) ^ 2 + (cY(c) - cY(q)) ^ 2 + (cZ(c) - cZ(q)) ^ 2) < Main.NumericUpDown3.Value).Select(Function(q) Difyr(q)).ToList()
+            Assert.Equal(near.Average(), averageDif(c), 9)
+            Assert.Equal(Math.Sqrt(near.Average(Function(d) (d - near.Average()) ^ 2)), standart(c), 9)
             ' Every list that the viewer and the classification read has one entry a cluster.
             For Each values In {MLPredo_1_Mean, MLPredo_4_Sigma, MLOrientationSetsRef, MLOrientationSetsCom, MLr, MLIcMean, MLBcSigma, MLang_Sigma, MLConfi, MLSloCom_Mean, MLCopCom_Sigma}
                 Assert.Equal(2, values.Count)

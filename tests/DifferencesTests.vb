@@ -47,7 +47,14 @@ Public Class DifferencesTests
                 Next
             Next
             Assert.Equal(1200, binned)
+            AssertReleased(file)
         Next
+
+        ' A file whose header does not convert stops the reading and is released all the same.
+        Dim broken = Path.Combine(folder, "broken.txt")
+        IO.File.WriteAllLines(broken, {"grid"})
+        Assert.ThrowsAny(Of InvalidCastException)(Sub() Main.OpenDifferences(broken))
+        AssertReleased(broken)
     End Sub
 
     <Fact>

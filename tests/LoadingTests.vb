@@ -14,9 +14,10 @@ Public Class LoadingTests
             Assert.Equal("1", Columns.TextBox4.Text)
             Columns.ComboBox4.SelectedIndex = 8
             Columns.Button2.PerformClick()
-            ' The mean of 1, 2, 3, and the root of 2 / (Count - 2), the same every time.
+            ' The mean of 1, 2, 3, and the root of 2 / (Count - 1), the same every time.
             Assert.Equal(Format(2, "0.0000000"), Main.TextBox1.Text)
-            Assert.Equal(Format(1.4142136, "0.0000000"), Main.TextBox2.Text)
+            Assert.Equal(Format(1, "0.0000000"), Main.TextBox2.Text)
+            AssertReleased(file)
         Next
     End Sub
 
@@ -25,6 +26,7 @@ Public Class LoadingTests
     <InlineData(" 77", 7, -1, -1, -1, 0, 0, 0, 77)>
     <InlineData(" 10 20 30", 4, 5, 6, -1, 10, 20, 30, 0)>
     <InlineData(" 10 20 30 77", 4, 5, 6, 7, 10, 20, 30, 77)>
+    <InlineData(" 10  20 30 ", 4, 5, 6, -1, 10, 20, 30, 0)>
     Public Sub ReferenceCloud_EachLayoutLandsInItsLists(fields As String, combo4 As Integer, combo5 As Integer, combo6 As Integer, combo7 As Integer,
                                                         red As Double, green As Double, blue As Double, intens As Double)
         Dim folder = Start()

@@ -109,6 +109,11 @@ Friend Module TestData
         Return PuntosFinales.Skip(MLNumberCluster.Take(c).Sum()).Take(MLNumberCluster(c)).ToList()
     End Function
 
+    ''' <summary>Throws while the program still holds the file open.</summary>
+    Sub AssertReleased(file As String)
+        IO.File.Open(file, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
+    End Sub
+
     ''' <summary>Closes the next message box the program shows, as the user's OK does.</summary>
     Sub AnswerNextMessage()
         Dim answer As New Timer With {.Interval = 200}
