@@ -1,7 +1,3 @@
-Imports System.Math
-Imports System.Drawing.Imaging
-Imports System.Threading.Thread
-
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement
-
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 

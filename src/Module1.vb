@@ -350,8 +350,6 @@ Module Module1
     ''' </summary>
     Public Sub Probabilidad()
 
-        Dim prob(amp), averaged(amp) As Double
-        Dim iz As Integer = 0
         Dim parte1, parte2, parte3, parte4, parte5 As Double
 
         ' The text is converted to Double implicitly, so blank or non-numeric text throws

@@ -54,9 +54,6 @@ Module Module2
         Dim xoxmenxo As Double = 0      ' es la variable xi - descarte de xorigen * xi - descarte de xorigen
         Dim yoxmenyo2 As Double = 0     ' es la variable yi - descarte de yorigen * yi - descarte de yorigen
         Dim zoxmenzo2 As Double = 0     ' es la variable zi - descarte de zorigen * zi - descarte de zorigen
-        Dim sumdistancesc As Double = 0
-
-        Dim sumdistancecl As Double
 
         For f = 1 To seleccio
             Dim ite As Integer = escollits(f)
@@ -66,12 +63,9 @@ Module Module2
             xoxmenxo = xoxmenxo + ((cX(ite) - xmean) ^ 2)
             yoxmenyo2 = yoxmenyo2 + ((cY(ite) - ymean) ^ 2)
             zoxmenzo2 = zoxmenzo2 + ((cZ(ite) - zmean) ^ 2)
-            sumdistancecl = ((cX(ite) - xmean) ^ 2) + ((cY(ite) - ymean) ^ 2) + ((cZ(ite) - zmean) ^ 2)
-            sumdistancesc = sumdistancesc + sumdistancecl
         Next
 
         Dim isalt As Integer 'isalt is the dimension of the matrix
-        Dim nrot As Integer
         Dim ROT, ROW_sum, b, c, d, s, t, u, z As Double
         Dim jmatC, kmatC As Integer
         Dim i, ii, kalpha As Integer
@@ -112,7 +106,6 @@ Module Module2
             EigenValuesT(ii) = EigenValues(ii)
             EigenValuesInc(ii) = 0
         Next
-        nrot = 0
         'Max iterations
         For i = 1 To 50
 
@@ -211,8 +204,6 @@ Module Module2
                             EigenVectors(jmatC, ii) = c - t * (b + c * u)
                             EigenVectors(jmatC, kalpha) = b + t * (c - b * u)
                         Next jmatC
-
-                        nrot = nrot + 1
 
                     End If
                 Next

@@ -272,13 +272,9 @@ Partial Module Module5
     End Sub
     Sub savclusters3()
         Dim count As Integer
-        Dim jckr As Integer
         Dim kx As Double
         Dim ky As Double
         Dim kz As Double
-        Dim KX2 As Double
-        Dim KY2 As Double
-        Dim KZ2 As Double
         Dim p0 As Integer
         Dim p1 As Integer
         Dim p2 As Integer
@@ -316,11 +312,7 @@ Partial Module Module5
         End If
 
         Dim cubeTotalVolume As ULong = (((amplex + 1) * (ampley + 1) * (amplez + 1)))
-        Dim cubeScannedVolume As Integer = 0
 
-
-        Dim jck As Integer = -1
-        Dim jckr_step As Integer = 1
         ' This is the neighbour search radius in cells. CType rounds to the nearest even number,
         ' so 5 / 2 = 2.5 gives 2, and the +1 makes it 3. The extra cell keeps the radius from
         ' being cut short by rounding down.
@@ -342,7 +334,6 @@ Partial Module Module5
                             If Referencia_NoReferencia(pcv) = True Then
                                 'new clusters
                                 seleccio = -1
-                                jck = -1
 
                                 For i2 = -point_step To point_step
                                     kx = i + i2
@@ -376,8 +367,6 @@ Partial Module Module5
                                                             seleccio = seleccio + 1
                                                             ReDim Preserve escollits(seleccio)
                                                             escollits(seleccio) = pcv2
-
-                                                            jck = jck + 1
                                                         End If
 
                                                     End If
@@ -433,7 +422,6 @@ jump1:
                                 p2 = 0
                             End If
                         Next
-                        jck = 0
                     End If
                 Next
             Next

@@ -1,33 +1,10 @@
 Imports System.IO
-Imports System.Net.Sockets
-Imports System.Drawing
-Imports System.Drawing.Imaging
-
-Imports System.Linq
-Imports System.Collections.Generic
 Imports System.Math
 
 
 Partial Module Module5
 
     Sub readCSVPoints4(ByVal CSV_FileName5 As String)
-
-        Dim kn As New List(Of Double)
-        Dim c1 As New List(Of Double)
-        Dim c2 As New List(Of Double)
-        Dim alfa0 As New List(Of Double)
-        Dim anglebeta1 As New List(Of Double)
-        Dim anglebeta2 As New List(Of Double)
-        Dim sng As New List(Of Double)
-        Dim kapa1 As New List(Of Double)
-        Dim kapa2 As New List(Of Double)
-        Dim difz As New List(Of Double)
-        Dim Xp As New List(Of Double)
-        Dim Yp As New List(Of Double)
-        Dim Zp As New List(Of Double)
-        Dim cc As New List(Of Double)
-        Dim str As New List(Of Integer)
-        Dim accept2 As New List(Of Boolean)
 
         Dim line As String = Nothing 'Text line
         Dim len As Integer = -1 'longitud de la línea
@@ -47,7 +24,6 @@ Partial Module Module5
 
         End Select
 
-        Dim L2 As Integer
         Using objReader As StreamReader = File.OpenText(myPath)
 
             ' The header is thirteen lines in this fixed order: amplex, ampley, amplez, cellsize2,
@@ -308,7 +284,6 @@ Partial Module Module5
                 selecciodist(n) = CInt(CDbl(myPoints2(m2 + 30).Trim))
 
                 accepted1.Add(True)
-                accept2.Add(False)
 
                 ' The ratio counts characters without line breaks, scaled to 90. Reading half of
                 ' logbytes_st_0 shows 45.

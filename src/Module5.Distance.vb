@@ -8,10 +8,9 @@ Partial Module Module5
         PrintLine(5, "Maximal Horizontal Distance: " & Format(CType(Form1.NumericUpDown6.Value(), Double), "0.0000"))
         PrintLine(5, "Minimal  Horizontal lDistance: " & Format(CType(Form1.NumericUpDown5.Value(), Double), "0.0000"))
         Dim comptador As Integer
-        Dim tdist, maxh, maxy, minh As Double
+        Dim tdist, maxh, maxy As Double
         maxy = CType(Form1.NumericUpDown7.Value(), Double)
         maxh = CType(Form1.NumericUpDown6.Value(), Double)
-        minh = CType(Form1.NumericUpDown5.Value(), Double)
         ' This is the diagonal of the vertical and horizontal limits. For example, maxh = 3 and
         ' maxy = 4 give 5.
         tdist = Sqrt((Pow(maxh, 2) + Pow(maxy, 2)))
@@ -50,7 +49,6 @@ Partial Module Module5
         PrintLine(3, NumberPointsReference)
         PrintLine(3, NumberPointsComparate)
         Dim Repet, difcamy1, difcamz2, secx, secy, secz, secx2, secy2, secz2 As Double
-        Dim first1 As Double = 0 'first cell
         ' -1 means no comparison point has been accepted yet. Otherwise seleccio is the index of
         ' the last entry in escollits.
         seleccio = -1
@@ -78,7 +76,6 @@ Partial Module Module5
                             ' becomes 0.
                             ReDim escollits(0)
                             'reset Selection
-                            Dim continuar As Integer = 0
                             For Repet = -1 * ncells To ncells 'x
                                 secx2 = secx + Repet
                                 ' Offsets that fall outside the grid are skipped, so edge cells

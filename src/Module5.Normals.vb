@@ -1,5 +1,3 @@
-Imports System.Drawing.Imaging
-Imports System.Drawing
 Partial Module Module5
     Sub carregarmodels()
         Form1.ProgressBar1.Value = 0
@@ -86,11 +84,10 @@ Partial Module Module5
         Dim dircreat As Boolean = True
         ReDim marc(360, 90)
         Dim referencia As Boolean
-        Dim sel As Integer
         Dim dip, di, dj, dk As Double
         Dim i2, j2, k2 As Double
         Dim id, jd, kd As Double
-        Dim sum, contador As Double
+        Dim contador As Double
         Dim punt, k As Integer
         Dim NumberInsert As ULong
         Dim f As Integer = 0
@@ -127,7 +124,6 @@ Partial Module Module5
         PrintLine(5, "Reference " & Form1.Label46.Text)
         PrintLine(5, "Compared " & Form1.Label47.Text)
 
-        sum = 0
         seleccio = 0
 
         NumberInsert = (amplex + 1) * (ampley + 1) * (amplez + 1)
@@ -145,7 +141,6 @@ Partial Module Module5
                             ' escollits(0) is never filled, so the neighbours chosen are in
                             ' escollits(1) to escollits(seleccio).
                             ReDim escollits(0)
-                            sel = 0
                             For di = -dip To dip
                                 id = i2 + di
                                 ' Each Continue For here skips only the current offset on its

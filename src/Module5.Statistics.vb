@@ -304,10 +304,6 @@ Partial Module Module5
 
 End Module
 
-Class Predicate
-
-End Class
-
 Module Estereoplot
     Public formeGraphics As System.Drawing.Graphics
     Public screen As Rectangle
