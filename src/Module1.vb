@@ -357,7 +357,7 @@ Module Module1
         parte1 = (averageDif(n) - Form1.TextBox1.Text) ^ 2
         parte2 = 2 * (Form1.TextBox2.Text ^ 2)
         parte3 = parte1 / parte2
-        parte4 = 2.718281828459045 ^ (-parte3)
+        parte4 = Math.E ^ (-parte3)
         ' A sigma of zero makes parte2 and parte5 zero; Double division then yields Infinity or
         ' NaN, not an exception.
         parte5 = (Form1.TextBox2.Text * Math.Sqrt(2 * Math.PI))

@@ -353,7 +353,7 @@ Module Module2
     Function NormalDistribution(value1 As Double, value2 As Double, value3 As Double) As Double
 
         'fórmula segons normal distribution
-        ProbabilityPatch(n) = (2.718281828459045 ^ (-(((value3 - value1) ^ 2) / (2 * (value2 ^ 2))))) / (value2 * Math.Sqrt(2 * Math.PI))
+        ProbabilityPatch(n) = (Math.E ^ (-(((value3 - value1) ^ 2) / (2 * (value2 ^ 2))))) / (value2 * Math.Sqrt(2 * Math.PI))
 
         If ProbabilityPatch(n) < 0.06 Then
             ' The side is decided against the TextBox1 text, not value1, and a value exactly at

@@ -266,8 +266,8 @@ Partial Module Module5
         End If
 
 
-        PrintLine(5, "Lower limit: " + CStr(Format(LimitInferior, "0.000000")))
-        PrintLine(5, "Upper limit: " + (CStr(Format(LimitSuperior, "0.000000"))))
+        PrintLine(5, "Lower limit: " + Format(LimitInferior, "0.000000"))
+        PrintLine(5, "Upper limit: " + Format(LimitSuperior, "0.000000"))
 
     End Sub
     Sub savclusters3()
@@ -317,7 +317,7 @@ Partial Module Module5
         ' so 5 / 2 = 2.5 gives 2, and the +1 makes it 3. The extra cell keeps the radius from
         ' being cut short by rounding down.
         Dim point_step As Integer = CType(((Form1.NumericUpDown3.Value) / Form1.NumericUpDown8.Value), Integer) ' per ajustar ad arxius petits
-        point_step = CType(Int(point_step), Integer) + 1
+        point_step = point_step + 1
 
 
         For i = 0 To amplex
@@ -433,7 +433,7 @@ jump1:
             Form1.ProgressBar2.Value = 60 + (((i * j * k) / cubeTotalVolume) * 20)
 
         Next
-        PrintLine(5, "Distance of neighbouring: " + CStr(Format(CDbl(Form1.NumericUpDown3.Value), "0.0000")))
+        PrintLine(5, "Distance of neighbouring: " + Format(CDbl(Form1.NumericUpDown3.Value), "0.0000"))
         Form1.ProgressBar1.Value = 100
 
         ' The List constructor copies apte2, so later changes to apte leave apte2 untouched.
@@ -451,7 +451,7 @@ jump1:
     ''' </summary>
     Sub buildclusters()
         Dim point_step As Integer = CType(((Form1.NumericUpDown3.Value) / Form1.NumericUpDown8.Value), Integer)
-        point_step = CType(Int(point_step), Integer) + 1
+        point_step = point_step + 1
         Dim canviat As Func(Of Integer, Boolean) = Function(p) Referencia_NoReferencia(p) AndAlso (Predomini1(p) = 1 Or Predomini1(p) = 2)
         Dim visitat(cX.Count - 1) As Boolean
         ' Mean spacing squared: the area that one reference point stands for.

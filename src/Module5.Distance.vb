@@ -9,8 +9,8 @@ Partial Module Module5
         PrintLine(5, "Minimal  Horizontal lDistance: " & Format(CType(Form1.NumericUpDown5.Value(), Double), "0.0000"))
         Dim comptador As Integer
         Dim tdist, maxh, maxy As Double
-        maxy = CType(Form1.NumericUpDown7.Value(), Double)
-        maxh = CType(Form1.NumericUpDown6.Value(), Double)
+        maxy = Form1.NumericUpDown7.Value
+        maxh = Form1.NumericUpDown6.Value
         ' This is the diagonal of the vertical and horizontal limits. For example, maxh = 3 and
         ' maxy = 4 give 5.
         tdist = Sqrt((Pow(maxh, 2) + Pow(maxy, 2)))
@@ -55,7 +55,7 @@ Partial Module Module5
         Dim com_reference, com_defo_pcm2 As Integer
         ' This counts every cell, including both ends of each range. For example, amplex = 9,
         ' ampley = 4 and amplez = 1 give 10 * 5 * 2 = 100.
-        total_iterations = CType((amplex + 1) * (ampley + 1) * (amplez + 1), ULong)
+        total_iterations = (amplex + 1) * (ampley + 1) * (amplez + 1)
         Form1.ProgressBar1.Value = 0
         For secx = 0 To amplex 'x
             For secy = 0 To ampley 'y

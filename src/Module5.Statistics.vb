@@ -352,8 +352,8 @@ Module Estereoplot
         ' erases the stereonet.
         formeGraphics = Form3.CreateGraphics()
         Dim half As Single = sizecirculeX / 2
-        formeGraphics.FillEllipse(Brushes.Gainsboro, poscirculeX, poscirculeY, (sizecirculeX + 0), (sizecirculeX + 0))
-        formeGraphics.DrawEllipse(Pens.Black, poscirculeX, poscirculeY, (sizecirculeX + 0), (sizecirculeX + 0))
+        formeGraphics.FillEllipse(Brushes.Gainsboro, poscirculeX, poscirculeY, sizecirculeX, sizecirculeX)
+        formeGraphics.DrawEllipse(Pens.Black, poscirculeX, poscirculeY, sizecirculeX, sizecirculeX)
         formeGraphics.DrawLine(Pens.Black, (poscirculeX + half), (poscirculeY), (poscirculeX + half), (poscirculeY - 10))
         formeGraphics.DrawLine(Pens.Black, (poscirculeX + half - 5), (poscirculeY + half), (poscirculeX + half + 5), (poscirculeY + half))
         formeGraphics.DrawLine(Pens.Black, (poscirculeX + half), (poscirculeY + half - 5), (poscirculeX + half), (poscirculeY + half + 5))
@@ -375,8 +375,8 @@ Module Estereoplot
             y = (Cos((90 - pend(p)) * (Math.PI / 180))) * (Sin(((orien(p)) - 180) * (Math.PI / 180)))
             Dim j As Double
             Dim k As Double
-            j = 1 * (y * Sqrt(1 / (1 - Kalfa)))
-            k = -1 * (x * Sqrt(1 / (1 - Kalfa)))
+            j = y * Sqrt(1 / (1 - Kalfa))
+            k = -x * Sqrt(1 / (1 - Kalfa))
             ' Screen Y grows downward. Because of the 180 shift, dip direction 0 lands below the
             ' centre and 90 lands left of it.
             node.X = (half * j) + poscirculeX + half - 2
@@ -390,8 +390,8 @@ Module Estereoplot
             Kalfa = -Sin((90 - pend(ClusterItem(p))) * (Math.PI / 180))
             x = (Cos((90 - pend(ClusterItem(p))) * (Math.PI / 180))) * (Cos(((orien(ClusterItem(p))) - 180) * (Math.PI / 180)))
             y = (Cos((90 - pend(ClusterItem(p))) * (Math.PI / 180))) * (Sin(((orien(ClusterItem(p))) - 180) * (Math.PI / 180)))
-            j = 1 * (y * Sqrt(1 / (1 - Kalfa)))
-            k = -1 * (x * Sqrt(1 / (1 - Kalfa)))
+            j = y * Sqrt(1 / (1 - Kalfa))
+            k = -x * Sqrt(1 / (1 - Kalfa))
             node.X = (half * j) + poscirculeX + half - 2
             node.Y = (half * k) + poscirculeY + half - 2
             Dim sb As New SolidBrush(color1)
