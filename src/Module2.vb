@@ -48,60 +48,60 @@ Module Module2
         ymean = Yaverage / seleccio
         zmean = Zaverage / seleccio
 
-        Dim yoxmenyo As Double = 0      ' es la variable yi - descarte de yorigen * zi - descarte de zorigen
-        Dim xoxmenzo As Double = 0      ' es la variable xi - descarte de xorigen * zi - descarte de zorigen
-        Dim xoxmenyo As Double = 0      ' es la variable xi - descarte de xorigen * yi - descarte de yorigen
-        Dim xoxmenxo As Double = 0      ' es la variable xi - descarte de xorigen * xi - descarte de xorigen
-        Dim yoxmenyo2 As Double = 0     ' es la variable yi - descarte de yorigen * yi - descarte de yorigen
-        Dim zoxmenzo2 As Double = 0     ' es la variable zi - descarte de zorigen * zi - descarte de zorigen
+        Dim sumYZ As Double = 0      ' es la variable yi - descarte de yorigen * zi - descarte de zorigen
+        Dim sumXZ As Double = 0      ' es la variable xi - descarte de xorigen * zi - descarte de zorigen
+        Dim sumXY As Double = 0      ' es la variable xi - descarte de xorigen * yi - descarte de yorigen
+        Dim sumXX As Double = 0      ' es la variable xi - descarte de xorigen * xi - descarte de xorigen
+        Dim sumYY As Double = 0     ' es la variable yi - descarte de yorigen * yi - descarte de yorigen
+        Dim sumZZ As Double = 0     ' es la variable zi - descarte de zorigen * zi - descarte de zorigen
 
         For f = 1 To seleccio
             Dim ite As Integer = escollits(f)
-            yoxmenyo = yoxmenyo + ((cY(ite) - ymean) * (cZ(ite) - zmean))
-            xoxmenzo = xoxmenzo + ((cX(ite) - xmean) * (cZ(ite) - zmean))
-            xoxmenyo = xoxmenyo + ((cX(ite) - xmean) * (cY(ite) - ymean))
-            xoxmenxo = xoxmenxo + ((cX(ite) - xmean) ^ 2)
-            yoxmenyo2 = yoxmenyo2 + ((cY(ite) - ymean) ^ 2)
-            zoxmenzo2 = zoxmenzo2 + ((cZ(ite) - zmean) ^ 2)
+            sumYZ = sumYZ + ((cY(ite) - ymean) * (cZ(ite) - zmean))
+            sumXZ = sumXZ + ((cX(ite) - xmean) * (cZ(ite) - zmean))
+            sumXY = sumXY + ((cX(ite) - xmean) * (cY(ite) - ymean))
+            sumXX = sumXX + ((cX(ite) - xmean) ^ 2)
+            sumYY = sumYY + ((cY(ite) - ymean) ^ 2)
+            sumZZ = sumZZ + ((cZ(ite) - zmean) ^ 2)
         Next
 
-        Dim isalt As Integer 'isalt is the dimension of the matrix
-        Dim ROT, ROW_sum, b, c, d, s, t, u, z As Double
+        Dim dimension As Integer
+        Dim ROT, threshold, b, c, d, s, t, u, z As Double
         Dim jmatC, kmatC As Integer
         Dim i, ii, kalpha As Integer
 
 
         'initialize to zero
-        isalt = 3
+        dimension = 3
         ' Arrays are sized 0 to 3 but only indices 1 to 3 are used. The rotations read and update
         ' only the upper triangle; the lower triangle keeps its initial values.
-        Dim Matrix(isalt, isalt) As Double
-        Dim EigenValuesT(isalt) As Double
-        Dim EigenVectors(isalt, isalt) As Double
-        Dim EigenValues(isalt) As Double
-        Dim EigenValuesInc(isalt) As Double
+        Dim Matrix(dimension, dimension) As Double
+        Dim EigenValuesT(dimension) As Double
+        Dim EigenVectors(dimension, dimension) As Double
+        Dim EigenValues(dimension) As Double
+        Dim EigenValuesInc(dimension) As Double
 
-        Matrix(1, 1) = xoxmenxo
-        Matrix(2, 2) = yoxmenyo2
-        Matrix(3, 3) = zoxmenzo2
-        Matrix(1, 2) = xoxmenyo
-        Matrix(2, 1) = xoxmenyo
-        Matrix(1, 3) = xoxmenzo
-        Matrix(3, 1) = xoxmenzo
-        Matrix(2, 3) = yoxmenyo
-        Matrix(3, 2) = yoxmenyo
+        Matrix(1, 1) = sumXX
+        Matrix(2, 2) = sumYY
+        Matrix(3, 3) = sumZZ
+        Matrix(1, 2) = sumXY
+        Matrix(2, 1) = sumXY
+        Matrix(1, 3) = sumXZ
+        Matrix(3, 1) = sumXZ
+        Matrix(2, 3) = sumYZ
+        Matrix(3, 2) = sumYZ
 
         ' EigenVectors starts as the identity. Each rotation is multiplied into it, so its columns
         ' end up as the eigenvectors.
-        For ii = 1 To isalt
-            For kalpha = 1 To isalt
+        For ii = 1 To dimension
+            For kalpha = 1 To dimension
 
                 EigenVectors(ii, kalpha) = 0
             Next
             EigenVectors(ii, ii) = 1
         Next
 
-        For ii = 1 To isalt
+        For ii = 1 To dimension
             EigenValues(ii) = Matrix(ii, ii)
             EigenValuesT(ii) = EigenValues(ii)
             EigenValuesInc(ii) = 0
@@ -111,8 +111,8 @@ Module Module2
 
             z = 0
             'sum absolute values of non diagonals
-            For ii = 1 To isalt - 1
-                For kalpha = ii + 1 To isalt
+            For ii = 1 To dimension - 1
+                For kalpha = ii + 1 To dimension
                     z = z + Math.Abs(Matrix(ii, kalpha))
                 Next
             Next
@@ -125,13 +125,13 @@ Module Module2
             ' In the first three sweeps only elements larger than a fifth of their mean magnitude
             ' (0.2 * z / 9) are rotated. Later sweeps rotate any nonzero element.
             If i < 4 Then
-                ROW_sum = (0.2 * z) / (isalt ^ 2)
+                threshold = (0.2 * z) / (dimension ^ 2)
             Else
-                ROW_sum = 0
+                threshold = 0
             End If
 
-            For ii = 1 To isalt - 1
-                For kalpha = ii + 1 To isalt
+            For ii = 1 To dimension - 1
+                For kalpha = ii + 1 To dimension
 
                     ROT = 100 * Math.Abs(Matrix(ii, kalpha))
                     ' After the fourth sweep, an element too small to change either diagonal entry
@@ -139,7 +139,7 @@ Module Module2
                     ' reach exactly zero.
                     If (i > 4 And (Math.Abs(EigenValuesT(ii)) + ROT = Math.Abs(EigenValuesT(ii))) And (Math.Abs(EigenValuesT(kalpha)) + ROT = Math.Abs(EigenValuesT(kalpha)))) Then
                         Matrix(ii, kalpha) = 0
-                    ElseIf (Math.Abs(Matrix(ii, kalpha)) > ROW_sum) Then
+                    ElseIf (Math.Abs(Matrix(ii, kalpha)) > threshold) Then
                         b = EigenValuesT(kalpha) - EigenValuesT(ii)
                         ' When b dwarfs the element, tan is taken as element / b, which avoids
                         ' overflow in d squared. Otherwise the smaller root is used, so |tan| <= 1
@@ -191,14 +191,14 @@ Module Module2
                         Next jmatC
 
 
-                        For jmatC = kalpha + 1 To isalt
+                        For jmatC = kalpha + 1 To dimension
                             c = Matrix(ii, jmatC)
                             b = Matrix(kalpha, jmatC)
                             Matrix(ii, jmatC) = c - t * (b + c * u)
                             Matrix(kalpha, jmatC) = b + t * (c - b * u)
                         Next jmatC
 
-                        For jmatC = 1 To isalt
+                        For jmatC = 1 To dimension
                             c = EigenVectors(jmatC, ii)
                             b = EigenVectors(jmatC, kalpha)
                             EigenVectors(jmatC, ii) = c - t * (b + c * u)
@@ -209,7 +209,7 @@ Module Module2
                 Next
             Next
 
-            For ii = 1 To isalt
+            For ii = 1 To dimension
                 EigenValues(ii) = EigenValues(ii) + EigenValuesInc(ii)
                 EigenValuesT(ii) = EigenValues(ii)
                 EigenValuesInc(ii) = 0
@@ -218,11 +218,11 @@ Module Module2
 
         ' Descending selection sort. Column 1 becomes the largest-eigenvalue direction, and column
         ' 3 the smallest, which is the normal of the best-fit plane.
-        For i = 1 To isalt - 1
+        For i = 1 To dimension - 1
             kmatC = i
             b = EigenValuesT(i)
             'Finds the largest eigenvalue from position i on
-            For jmatC = i + 1 To isalt
+            For jmatC = i + 1 To dimension
                 If (EigenValuesT(jmatC) > b) Then
                     kmatC = jmatC
                     b = EigenValuesT(jmatC)
@@ -232,7 +232,7 @@ Module Module2
             If (kmatC <> i) Then
                 EigenValuesT(kmatC) = EigenValuesT(i)
                 EigenValuesT(i) = b
-                For jmatC = 1 To isalt
+                For jmatC = 1 To dimension
                     b = EigenVectors(jmatC, i)
                     EigenVectors(jmatC, i) = EigenVectors(jmatC, kmatC)
                     EigenVectors(jmatC, kmatC) = b

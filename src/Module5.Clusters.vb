@@ -406,8 +406,8 @@ Partial Module Module5
 
                                 averageDif(pcv) = averageDif(pcv) / (seleccio + 1)
 
-                                For numdeces = 0 To seleccio
-                                    standart(pcv) = ((averageDif(pcv) - Difyr(escollits(numdeces))) ^ 2) + standart(pcv)
+                                For count = 0 To seleccio
+                                    standart(pcv) = ((averageDif(pcv) - Difyr(escollits(count))) ^ 2) + standart(pcv)
                                 Next
 
                                 standart(pcv) = Math.Sqrt(standart(pcv) / (seleccio + 1))

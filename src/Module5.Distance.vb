@@ -48,7 +48,7 @@ Partial Module Module5
         PrintLine(3, cZ.Min())
         PrintLine(3, NumberPointsReference)
         PrintLine(3, NumberPointsComparate)
-        Dim Repet, difcamy1, difcamz2, secx, secy, secz, secx2, secy2, secz2 As Double
+        Dim dsecx, dsecy, dsecz, secx, secy, secz, secx2, secy2, secz2 As Double
         ' -1 means no comparison point has been accepted yet. Otherwise seleccio is the index of
         ' the last entry in escollits.
         seleccio = -1
@@ -76,16 +76,16 @@ Partial Module Module5
                             ' becomes 0.
                             ReDim escollits(0)
                             'reset Selection
-                            For Repet = -1 * ncells To ncells 'x
-                                secx2 = secx + Repet
+                            For dsecx = -ncells To ncells 'x
+                                secx2 = secx + dsecx
                                 ' Offsets that fall outside the grid are skipped, so edge cells
                                 ' search a smaller neighbourhood.
                                 If secx2 < 0 Or secx2 > amplex Then Continue For
-                                For difcamy1 = -1 * ncells To ncells 'y
-                                    secy2 = secy + difcamy1
+                                For dsecy = -ncells To ncells 'y
+                                    secy2 = secy + dsecy
                                     If secy2 < 0 Or secy2 > ampley Then Continue For
-                                    For difcamz2 = -1 * ncells To ncells 'z
-                                        secz2 = secz + difcamz2
+                                    For dsecz = -ncells To ncells 'z
+                                        secz2 = secz + dsecz
                                         If secz2 < 0 Or secz2 > amplez Then Continue For
 
                                         ' Iteration form

@@ -305,7 +305,7 @@ Partial Module Module5
 
         Form1.ProgressBar1.Value = 100
         Form1.ProgressBar2.Value = 40
-        If Processtatus = 0 Then
+        If processtatus = 0 Then
             Form1.Button6.Enabled = True
         End If
 

@@ -361,13 +361,12 @@ Module Estereoplot
         Dim x, y, Kalfa As Double
         Dim node As Point = New Point()
 
-        Dim statut As Integer = -1
         color2 = System.Drawing.Color.FromArgb(255, System.Drawing.Color.CornflowerBlue)
 
         ' NumericUpDown1 is a 1-based cluster number. The loop covers that cluster's
         ' MLNumberCluster slots in PuntosFinales, starting at valorinicial; p is the point.
-        For statut = valorinicial To (MLNumberCluster(Form3.NumericUpDown1.Value - 1)) + valorinicial - 1
-            Dim p As Integer = PuntosFinales(statut)
+        For slot As Integer = valorinicial To (MLNumberCluster(Form3.NumericUpDown1.Value - 1)) + valorinicial - 1
+            Dim p As Integer = PuntosFinales(slot)
             ' Equal-area mapping: the radius works out to sqrt(1 - cos dip). Dip 0 plots at the
             ' centre, dip 60 at 0.707 of the radius, and dip 90 on the rim.
             Kalfa = -Sin((90 - pend(p)) * (Math.PI / 180))
@@ -407,70 +406,70 @@ Module Estereoplot
         FileOpen(7, RootFold & "\Clasificacio.txt", OpenMode.Output)
         Dim valor_concordancia As Integer
         Dim valor_contrari_concordancia As Integer
-        Dim codinermesprop3 As Integer
+        Dim inici As Integer
         ' Every ML list read below needs at least MLCx.Count entries. PuntosFinales needs at least
         ' the sum of MLNumberCluster entries.
-        For statut As Integer = 0 To MLCx.Count - 1
-            If (MLPositiveVol(statut) > 0) And (MLNegativeVol(statut) < 0.00099) Then valor_concordancia = valor_concordancia + 1
-            If MLPredo_1_Mean(statut) > 1.88 And MLPredo_1_Sigma(statut) < 0.32 Then valor_concordancia = valor_concordancia + 1
-            If MLPredo_2_Mean(statut) > 11 And (MLPredo_2_Mean(statut) < 54) And MLPredo_2_Sigma(statut) > 13 And MLPredo_2_Sigma(statut) < 28 Then valor_concordancia = valor_concordancia + 1
-            If MLPredo_3_Mean(statut) < 2.26 And MLPredo_3_Sigma(statut) < 6.8 Then valor_concordancia = valor_concordancia + 1
-            If MLPredo_4_Mean(statut) > 46 And (MLPredo_4_Mean(statut) < 89) And MLPredo_4_Sigma(statut) > 13 And MLPredo_4_Sigma(statut) < 28 Then valor_concordancia = valor_concordancia + 1
-            If MLOrientationSetsRef(statut) > 8 And MLOrientationSetsRef(statut) < 25 And MLOrientationSetsCom(statut) > 7 And MLOrientationSetsCom(statut) < 25 Then valor_concordancia = valor_concordancia + 1
-            If MLIrMean(statut) > 121 And MLIrMean(statut) < 223 And MLIrSigma(statut) > 20 And MLIrSigma(statut) < 36 Then valor_concordancia = valor_concordancia + 1
-            If MLIcMean(statut) > 142 And MLIcMean(statut) < 229 And MLIcSigma(statut) > 23 And MLIcSigma(statut) < 50 Then valor_concordancia = valor_concordancia + 1
-            If MLr(statut) > -0.9 And MLr(statut) < -0.34 Then valor_concordancia = valor_concordancia + 1
-            If MLAziRef_Mean(statut) - MLAziCom_Mean(statut) < 2.55 And MLAziRef_Mean(statut) - MLAziCom_Mean(statut) > -3.35 Then valor_concordancia = valor_concordancia + 1
-            If MLSloRef_Mean(statut) - MLSloCom_Mean(statut) < 9 And MLSloRef_Mean(statut) - MLSloCom_Mean(statut) > -2.27 Then valor_concordancia = valor_concordancia + 1
-            If (MLCopRef_Mean(statut) - MLCopCom_Mean(statut) < 0.11 And MLCopRef_Mean(statut) - MLCopCom_Mean(statut) > -0.67) And (MLCopRef_Sigma(statut) - MLCopCom_Sigma(statut) < 0.033 And MLCopRef_Sigma(statut) - MLCopCom_Sigma(statut) > -0.3) Then valor_concordancia = valor_concordancia + 1
-            If (MLColRef_Mean(statut) - MLColCom_Mean(statut) < 0.077 And MLColRef_Mean(statut) - MLColCom_Mean(statut) > -0.003) And (MLColRef_Sigma(statut) - MLColCom_Sigma(statut) < 0.02 And MLColRef_Sigma(statut) - MLColCom_Sigma(statut) > -0.0062) Then valor_concordancia = valor_concordancia + 1
-            If MLang_Mean(statut) < 0.31 And MLang_Mean(statut) > 0.01 And MLang_Sigma(statut) < 0.078 And MLang_Sigma(statut) > 0.005 Then valor_concordancia = valor_concordancia + 1
+        For cluster As Integer = 0 To MLCx.Count - 1
+            If (MLPositiveVol(cluster) > 0) And (MLNegativeVol(cluster) < 0.00099) Then valor_concordancia = valor_concordancia + 1
+            If MLPredo_1_Mean(cluster) > 1.88 And MLPredo_1_Sigma(cluster) < 0.32 Then valor_concordancia = valor_concordancia + 1
+            If MLPredo_2_Mean(cluster) > 11 And (MLPredo_2_Mean(cluster) < 54) And MLPredo_2_Sigma(cluster) > 13 And MLPredo_2_Sigma(cluster) < 28 Then valor_concordancia = valor_concordancia + 1
+            If MLPredo_3_Mean(cluster) < 2.26 And MLPredo_3_Sigma(cluster) < 6.8 Then valor_concordancia = valor_concordancia + 1
+            If MLPredo_4_Mean(cluster) > 46 And (MLPredo_4_Mean(cluster) < 89) And MLPredo_4_Sigma(cluster) > 13 And MLPredo_4_Sigma(cluster) < 28 Then valor_concordancia = valor_concordancia + 1
+            If MLOrientationSetsRef(cluster) > 8 And MLOrientationSetsRef(cluster) < 25 And MLOrientationSetsCom(cluster) > 7 And MLOrientationSetsCom(cluster) < 25 Then valor_concordancia = valor_concordancia + 1
+            If MLIrMean(cluster) > 121 And MLIrMean(cluster) < 223 And MLIrSigma(cluster) > 20 And MLIrSigma(cluster) < 36 Then valor_concordancia = valor_concordancia + 1
+            If MLIcMean(cluster) > 142 And MLIcMean(cluster) < 229 And MLIcSigma(cluster) > 23 And MLIcSigma(cluster) < 50 Then valor_concordancia = valor_concordancia + 1
+            If MLr(cluster) > -0.9 And MLr(cluster) < -0.34 Then valor_concordancia = valor_concordancia + 1
+            If MLAziRef_Mean(cluster) - MLAziCom_Mean(cluster) < 2.55 And MLAziRef_Mean(cluster) - MLAziCom_Mean(cluster) > -3.35 Then valor_concordancia = valor_concordancia + 1
+            If MLSloRef_Mean(cluster) - MLSloCom_Mean(cluster) < 9 And MLSloRef_Mean(cluster) - MLSloCom_Mean(cluster) > -2.27 Then valor_concordancia = valor_concordancia + 1
+            If (MLCopRef_Mean(cluster) - MLCopCom_Mean(cluster) < 0.11 And MLCopRef_Mean(cluster) - MLCopCom_Mean(cluster) > -0.67) And (MLCopRef_Sigma(cluster) - MLCopCom_Sigma(cluster) < 0.033 And MLCopRef_Sigma(cluster) - MLCopCom_Sigma(cluster) > -0.3) Then valor_concordancia = valor_concordancia + 1
+            If (MLColRef_Mean(cluster) - MLColCom_Mean(cluster) < 0.077 And MLColRef_Mean(cluster) - MLColCom_Mean(cluster) > -0.003) And (MLColRef_Sigma(cluster) - MLColCom_Sigma(cluster) < 0.02 And MLColRef_Sigma(cluster) - MLColCom_Sigma(cluster) > -0.0062) Then valor_concordancia = valor_concordancia + 1
+            If MLang_Mean(cluster) < 0.31 And MLang_Mean(cluster) > 0.01 And MLang_Sigma(cluster) < 0.078 And MLang_Sigma(cluster) > 0.005 Then valor_concordancia = valor_concordancia + 1
 
             ' Each of the 14 rules adds one point, and 7.1428 is about 100/14. The 0.001 lifts a
             ' full match to 100 (14 * 7.1428 = 99.9992). The threshold of 70 needs at least 10
             ' rules: 10 gives 71, 9 gives 64.
             If Truncate(valor_concordancia * 7.1428 + 0.001) > 70 Then
-                MLCodi(statut) = "4"
-                MLConfi(statut) = Truncate(valor_concordancia * 7.1428 + 0.001)
-                For clusters As Integer = 0 To MLNumberCluster(statut) - 1
+                MLCodi(cluster) = "4"
+                MLConfi(cluster) = Truncate(valor_concordancia * 7.1428 + 0.001)
+                For punt As Integer = 0 To MLNumberCluster(cluster) - 1
                     ' Output columns are x, y, z, the 1-based cluster number, the score, and the
                     ' class code "4".
-                    PrintLine(7, cX(PuntosFinales(codinermesprop3 + clusters)), cY(PuntosFinales(codinermesprop3 + clusters)), cZ(PuntosFinales(codinermesprop3 + clusters)), statut + 1, Truncate(valor_concordancia * 7.1428 + 0.001), "4")
+                    PrintLine(7, cX(PuntosFinales(inici + punt)), cY(PuntosFinales(inici + punt)), cZ(PuntosFinales(inici + punt)), cluster + 1, Truncate(valor_concordancia * 7.1428 + 0.001), "4")
                 Next
             End If
 
-            If MLNegativeVol(statut) > 0 And MLPositiveVol(statut) < 0.001 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLPredo_1_Mean(statut) < 1.1 And MLPredo_1_Sigma(statut) < 0.1 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If (MLPredo_2_Mean(statut) > 52) And (MLPredo_2_Mean(statut) < 67) And MLPredo_2_Sigma(statut) > 13 And MLPredo_2_Sigma(statut) < 21 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If (MLPredo_3_Mean(statut) < 48) And (MLPredo_3_Mean(statut) > 33) And MLPredo_3_Sigma(statut) > 13 And MLPredo_3_Sigma(statut) < 21 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If (MLPredo_4_Mean(statut) >= 0) And (MLPredo_4_Mean(statut) < 1) And MLPredo_4_Sigma(statut) >= 0 And MLPredo_4_Sigma(statut) < 1 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLNegativeVol(cluster) > 0 And MLPositiveVol(cluster) < 0.001 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLPredo_1_Mean(cluster) < 1.1 And MLPredo_1_Sigma(cluster) < 0.1 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If (MLPredo_2_Mean(cluster) > 52) And (MLPredo_2_Mean(cluster) < 67) And MLPredo_2_Sigma(cluster) > 13 And MLPredo_2_Sigma(cluster) < 21 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If (MLPredo_3_Mean(cluster) < 48) And (MLPredo_3_Mean(cluster) > 33) And MLPredo_3_Sigma(cluster) > 13 And MLPredo_3_Sigma(cluster) < 21 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If (MLPredo_4_Mean(cluster) >= 0) And (MLPredo_4_Mean(cluster) < 1) And MLPredo_4_Sigma(cluster) >= 0 And MLPredo_4_Sigma(cluster) < 1 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
 
 
-            If MLOrientationSetsRef(statut) > 22 And MLOrientationSetsRef(statut) < 42 And MLOrientationSetsCom(statut) > 22 And MLOrientationSetsCom(statut) < 55 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLIrMean(statut) > 178 And MLIrMean(statut) < 200 And MLIrSigma(statut) > 25 And MLIrSigma(statut) < 29 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLIcMean(statut) > 191 And MLIcMean(statut) < 220 And MLIcSigma(statut) > 22 And MLIcSigma(statut) < 34 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLr(statut) > -0.28 And MLr(statut) < 0.2 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLAziRef_Mean(statut) - MLAziCom_Mean(statut) < 0.45 And MLAziRef_Mean(statut) - MLAziCom_Mean(statut) > -0.7 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLSloRef_Mean(statut) - MLSloCom_Mean(statut) < 0.45 And MLSloRef_Mean(statut) - MLSloCom_Mean(statut) > -2.5 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If (MLCopRef_Mean(statut) - MLCopCom_Mean(statut) < 0.07 And MLCopRef_Mean(statut) - MLCopCom_Mean(statut) > 0) And (MLCopRef_Sigma(statut) - MLCopCom_Sigma(statut) < 0.08 And MLCopRef_Sigma(statut) - MLCopCom_Sigma(statut) > 0) Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If (MLColRef_Mean(statut) - MLColCom_Mean(statut) < 0.003 And MLColRef_Mean(statut) - MLColCom_Mean(statut) > -0.0095) And (MLColRef_Sigma(statut) - MLColCom_Sigma(statut) < 0.005 And MLColRef_Sigma(statut) - MLColCom_Sigma(statut) > -0.0035) Then valor_contrari_concordancia = valor_contrari_concordancia + 1
-            If MLang_Mean(statut) < 0.03 And MLang_Mean(statut) > 0.009 And MLang_Sigma(statut) < 0.015 And MLang_Sigma(statut) > 0.003 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLOrientationSetsRef(cluster) > 22 And MLOrientationSetsRef(cluster) < 42 And MLOrientationSetsCom(cluster) > 22 And MLOrientationSetsCom(cluster) < 55 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLIrMean(cluster) > 178 And MLIrMean(cluster) < 200 And MLIrSigma(cluster) > 25 And MLIrSigma(cluster) < 29 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLIcMean(cluster) > 191 And MLIcMean(cluster) < 220 And MLIcSigma(cluster) > 22 And MLIcSigma(cluster) < 34 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLr(cluster) > -0.28 And MLr(cluster) < 0.2 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLAziRef_Mean(cluster) - MLAziCom_Mean(cluster) < 0.45 And MLAziRef_Mean(cluster) - MLAziCom_Mean(cluster) > -0.7 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLSloRef_Mean(cluster) - MLSloCom_Mean(cluster) < 0.45 And MLSloRef_Mean(cluster) - MLSloCom_Mean(cluster) > -2.5 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If (MLCopRef_Mean(cluster) - MLCopCom_Mean(cluster) < 0.07 And MLCopRef_Mean(cluster) - MLCopCom_Mean(cluster) > 0) And (MLCopRef_Sigma(cluster) - MLCopCom_Sigma(cluster) < 0.08 And MLCopRef_Sigma(cluster) - MLCopCom_Sigma(cluster) > 0) Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If (MLColRef_Mean(cluster) - MLColCom_Mean(cluster) < 0.003 And MLColRef_Mean(cluster) - MLColCom_Mean(cluster) > -0.0095) And (MLColRef_Sigma(cluster) - MLColCom_Sigma(cluster) < 0.005 And MLColRef_Sigma(cluster) - MLColCom_Sigma(cluster) > -0.0035) Then valor_contrari_concordancia = valor_contrari_concordancia + 1
+            If MLang_Mean(cluster) < 0.03 And MLang_Mean(cluster) > 0.009 And MLang_Sigma(cluster) < 0.015 And MLang_Sigma(cluster) > 0.003 Then valor_contrari_concordancia = valor_contrari_concordancia + 1
 
             ' The contrary rules use the same 14-rule scale and threshold. A cluster that passes
             ' both blocks is written twice, once as "4" and once as "3".
             If Truncate(valor_contrari_concordancia * 7.1428 + 0.001) > 70 Then
-                MLCodi(statut) = "3"
-                MLConfi(statut) = Truncate(valor_contrari_concordancia * 7.1428 + 0.001)
-                Dim begin As Integer = codinermesprop3
-                Dim final As Integer = codinermesprop3 + MLNumberCluster(statut) - 1
-                For clusters As Integer = begin To final
-                    PrintLine(7, cX(PuntosFinales(clusters)), cY(PuntosFinales(clusters)), cZ(PuntosFinales(clusters)), statut + 1, Truncate(valor_contrari_concordancia * 7.1428 + 0.001), "3")
+                MLCodi(cluster) = "3"
+                MLConfi(cluster) = Truncate(valor_contrari_concordancia * 7.1428 + 0.001)
+                Dim begin As Integer = inici
+                Dim final As Integer = inici + MLNumberCluster(cluster) - 1
+                For slot As Integer = begin To final
+                    PrintLine(7, cX(PuntosFinales(slot)), cY(PuntosFinales(slot)), cZ(PuntosFinales(slot)), cluster + 1, Truncate(valor_contrari_concordancia * 7.1428 + 0.001), "3")
                 Next
             End If
             ' Running offset into PuntosFinales. Each cluster's points are stored one after another
             ' in ML order, so this must advance even when nothing is printed. With counts 5 and 3,
             ' the second cluster starts at slot 5.
-            codinermesprop3 = MLNumberCluster(statut) + codinermesprop3
+            inici = MLNumberCluster(cluster) + inici
             ' Counters are reset per cluster so that scores do not carry over.
             valor_concordancia = 0
             valor_contrari_concordancia = 0
